@@ -8,7 +8,7 @@ paquetes=$(dotnet nuget locals global-packages -l | sed 's/^[^:]*: *//')
 runner="$paquetes/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 pasados=0; fallados=0; estado=0
 for proyecto in tests/SyriRa.Tests/SyriRa.Tests.vbproj; do
-    dotnet build "$proyecto" -nologo -v q || exit 1
+    dotnet build "$proyecto" -nologo -v q -clp:ErrorsOnly || exit 1
     dll="$(dirname "$proyecto")/bin/Debug/net48/$(basename "${proyecto%.*}").dll"
     salida=$(mktemp)
     timeout 1200 xvfb-run -a mono "$runner" "$dll" 2>&1 | tee "$salida"

@@ -72,8 +72,8 @@ Public Class buscarForm
                 bSource.DataSource = getAbonadosTable(False)
                 bSource.Sort = "apellido"
                 bSource.Filter = "" 'Redundante.
-                DataSearch.DataSource = bSource
                 DataSearch.AutoGenerateColumns = True
+                DataSearch.DataSource = bSource
 
                 Dim col As DataGridViewColumn
 

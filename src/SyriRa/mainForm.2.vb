@@ -66,6 +66,66 @@ Partial Public Class mainForm
     End Sub
 #End Region
 
+#Region "Usuarios, abonados y acerca de"
+    Private Sub MenuUsuarios_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuUsuarios.Click, ToolStripUsuarios.Click
+        usersForm.ShowDialog()
+    End Sub
+
+    Private Sub MenuAbonados_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuAbonados.Click, ToolStripAbonados.Click
+        abonadosForm.cargaForm()
+        abonadosForm.preparaForm()
+        abonadosForm.ShowDialog()
+        muestraAbonadoSeleccionado()
+    End Sub
+
+    Private Sub BuscarAbonado_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BuscarAbonado.Click
+        With buscarForm
+            .Tag = "abonado"
+            .Text = " Buscar abonado"
+            If .ShowDialog() = DialogResult.OK Then muestraAbonadoSeleccionado()
+        End With
+    End Sub
+
+    Private Sub MenuAcercaDe_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuAcercaDe.Click
+        acercaDeForm.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Shows abonadoSeleccionado (or none) with its panel and configuration, loads its own section
+    ''' values (its configuration's when it has none stored) and rebuilds the sections and events
+    ''' grids for it.
+    ''' </summary>
+    Private Sub muestraAbonadoSeleccionado()
+        panelSeleccionado = Nothing
+        configuracionSeleccionada = Nothing
+        TextAbonado.Text = ""
+        TextPanel.Text = ""
+        TextConfig.Text = ""
+        TextTelefono.Text = ""
+
+        If abonadoSeleccionado IsNot Nothing Then
+            With abonadoSeleccionado
+                panelSeleccionado = panel.findPanelById(paneles, .id_panel)
+                configuracionSeleccionada = configuracion.findConfiguracionById(configuraciones, .id_configuracion)
+                TextAbonado.Text = .nombreCompleto
+                If panelSeleccionado IsNot Nothing Then TextPanel.Text = panelSeleccionado.ToString
+                If configuracionSeleccionada IsNot Nothing Then TextConfig.Text = configuracionSeleccionada.descripcion
+                TextTelefono.Text = .tel1
+
+                .secciones.configuracionValores.Clear()
+                readAbonadoValores(abonadoSeleccionado)
+                If .secciones.configuracionValores.Count = 0 AndAlso configuracionSeleccionada IsNot Nothing Then
+                    configuracionSeleccionada.copyTo(.secciones)
+                End If
+            End With
+        End If
+
+        preparaSecciones(DataSecciones, eliminarColumnasSecciones, bSourceSecciones, panelSeleccionado, True)
+        acomodaColumnas(DataSecciones, eliminarColumnasSecciones)
+        actualizaListaEventos()
+    End Sub
+#End Region
+
 #Region "Enlace con la central"
     ''' <summary>
     ''' Stops the link and leaves the monitor as it is before connecting.

@@ -62,10 +62,10 @@ Module mainModule
         bSource.Filter = ""
 
         If DataSecciones IsNot Nothing Then
-            DataSecciones.DataSource = bSource
-            ' Turned on after DataSource is set. The columns come from the table, and the loop
-            ' below only marks the unwanted ones.
+            ' Turned on before DataSource is set, so that the columns come from the table; the
+            ' loop below only marks the unwanted ones.
             DataSecciones.AutoGenerateColumns = True
+            DataSecciones.DataSource = bSource
         End If
 
         If DataSecciones IsNot Nothing Then
@@ -164,8 +164,8 @@ Module mainModule
 
         'no queda otra que regenerarlas, y despues eliminar las que hay que eliminar
         If DataEventos IsNot Nothing Then
-            DataEventos.DataSource = bSource
             DataEventos.AutoGenerateColumns = True
+            DataEventos.DataSource = bSource
 
             For Each fila As DataGridViewColumn In DataEventos.Columns
                 Select Case fila.Name.ToLower
@@ -230,8 +230,8 @@ Module mainModule
         bSource.Filter = ""
 
         If DataGruposSecciones IsNot Nothing Then
-            DataGruposSecciones.DataSource = bSource
             DataGruposSecciones.AutoGenerateColumns = True
+            DataGruposSecciones.DataSource = bSource
         End If
 
         If DataGruposSecciones IsNot Nothing Then

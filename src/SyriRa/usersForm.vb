@@ -12,7 +12,7 @@ Public Class usersForm
 
     Public Sub preparaForm(ByVal user As String)
         ComboUsuario.Items.Clear()
-        ComboUsuario.DisplayMember = "usuario"
+        ComboUsuario.DisplayMember = "v"
         For Each usr As usuario In usuarios
             ComboUsuario.Items.Add(usr)
         Next

@@ -65,7 +65,7 @@ Public Class Programa
                                            ' Run outside the tick, so that a dialog it opens is answered too.
                                            f.BeginInvoke(Sub()
                                                              responder(f)
-                                                             atendidos.Remove(f)
+                                                             If f.DialogResult = DialogResult.None Then atendidos.Remove(f)
                                                          End Sub)
                                            Return
                                        End If
@@ -83,7 +83,11 @@ Public Class Programa
     ' Closes a message box with its first button (Yes / OK).
     Public Shared Sub Aceptar(ByVal f As Form)
         f.DialogResult = DialogResult.Yes
-        f.Close()
+    End Sub
+
+    ' Runs a private handler of a form, as the control's event would.
+    Public Shared Sub Evento(ByVal f As Object, ByVal nombre As String, ByVal e As EventArgs)
+        f.GetType().GetMethod(nombre, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Nothing, e})
     End Sub
 
     ''' <summary>

@@ -1,0 +1,109 @@
+''' <summary>
+''' Users, subscribers, the subscriber search and printing, opened from the main window.
+''' </summary>
+<Collection("Programa")>
+Public Class AbonadosTests
+
+    ' Fills abonadosForm as a user would for a new subscriber.
+    Private Shared Sub NuevoAbonado(ByVal f As abonadosForm, ByVal apellido As String, ByVal nombre As String, ByVal conProvincia As Boolean)
+        f.Alta.PerformClick()
+        f.TextApellido.Text = apellido : f.TextNombre.Text = nombre
+        f.TextCodigo.Text = "1A2B"
+        f.ComboPanel.SelectedIndex = 0 : f.ComboConfiguracion.SelectedIndex = 0
+        f.TextCalle.Text = "mitre" : f.TextNumero.Text = "12" : f.TextPiso.Text = "3" : f.TextDepto.Text = "B"
+        f.TextLocalidad.Text = "tandil" : f.TextCP.Text = "7000" : f.TextTel1.Text = "4441234"
+        If conProvincia Then f.ComboProvincia.SelectedIndex = 0
+        f.TextContacto1.Text = "juan vecino" : f.TextTelefono1.Text = "555" : f.ComboRelacion1.SelectedIndex = 1
+        f.Ok.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Usuarios_UnoNuevoSeGuardaYSeLee_YElLogueadoNoSePuedeBorrar()
+        Dim titulos As List(Of String) = Nothing
+        Programa.EnUI(Sub()
+                          titulos = Programa.Respondiendo(Sub(f)
+                                                              Dim u = TryCast(f, usersForm)
+                                                              If u Is Nothing Then Programa.Aceptar(f) : Return
+                                                              ' The logged-in user is shown selected; deleting it is refused.
+                                                              u.Baja.PerformClick()
+                                                              u.Alta.PerformClick()
+                                                              u.ComboUsuario.Text = "operador" : u.TextPass.Text = "clave" : u.ComboNivel.SelectedIndex = 1
+                                                              u.Ok.PerformClick()
+                                                              u.Close()
+                                                          End Sub, Sub() Programa.Principal.MenuUsuarios.PerformClick())
+                          readUsers()
+                      End Sub)
+        Assert.Equal({" Usuarios", "Error"}, titulos.ToArray())
+        Dim op = usuario.findUserByName(usuarios, "operador")
+        Assert.Equal("clave", op.password)
+        Assert.Equal(2, CInt(op.nivel))
+        Assert.NotNull(usuario.findUserByName(usuarios, "admin"))
+    End Sub
+
+    <Fact>
+    Public Sub Abonado_SeGuardaSeBuscaYQuedaSeleccionadoConSusValores_YSeImprimenSusDatos()
+        Programa.EnUI(Sub()
+                          Programa.Respondiendo(Sub(f)
+                                                    If TypeOf f Is abonadosForm Then
+                                                        NuevoAbonado(f, "gómez", "ana maría", True)
+                                                        f.Close()
+                                                    End If
+                                                End Sub, Sub() Programa.Principal.MenuAbonados.PerformClick())
+                          Dim ab = abonados.Single(Function(a) a.apellido = "gómez")
+                          ' Values of its own, stored before it is selected.
+                          saveAbonadoValores(New configuracionValor With {.id_seccion = 4, .id_item = 1, .valor = "99", .id_estado = 0}, ab.id_abonado)
+                          abonadoSeleccionado = Nothing
+
+                          Programa.Respondiendo(Sub(f)
+                                                    Dim b = TryCast(f, buscarForm)
+                                                    b.TextFiltro.Text = "gÓm"
+                                                    Programa.Evento(b, "TextFiltro_KeyDown", New KeyEventArgs(Keys.Enter))
+                                                    Assert.Equal(1, b.DataSearch.Rows.Count)
+                                                    b.DataSearch.Rows(0).Selected = True
+                                                    b.Ok.PerformClick()
+                                                End Sub, Sub() Programa.Principal.BuscarAbonado.PerformClick())
+
+                          With Programa.Principal
+                              Assert.Same(ab, abonadoSeleccionado)
+                              Assert.Equal("GÓMEZ, Ana María", .TextAbonado.Text)
+                              Assert.Equal("SR8 1.0", .TextPanel.Text)
+                              Assert.Equal("Configuración de fábrica", .TextConfig.Text)
+                              Assert.Equal("4441234", .TextTelefono.Text)
+                              Assert.Same(paneles(0), panelSeleccionado)
+                              Assert.Equal(7, .DataSecciones.Rows.Count)
+                          End With
+                          Assert.Equal("99", ab.secciones.configuracionValores.Single().valor)
+
+                          Dim lineas = imprimirDatosAbonado().Select(Function(l) l.text.TrimEnd()).ToArray()
+                          Assert.Equal({"ABONADO: GÓMEZ, Ana María", "", "ID:             " & ab.id_abonado, "Panel:          SR8 1.0",
+                                        "Configuración:  Configuración De Fábrica", "", "Dirección:      Mitre 12, Piso 3 Departamento B",
+                                        "                Tandil (7000), Buenos Aires", "Teléfono:       4441234", "", "Contactos",
+                                        "Juan Vecino (Policía): 555", "", "Observaciones", "", "", ""}, lineas)
+
+                          ' Without values of its own, it starts from its configuration's.
+                          deleteAbonadoValores(ab.id_abonado)
+                          Programa.Respondiendo(Sub(f) CType(f, buscarForm).Ok.PerformClick(), Sub() Programa.Principal.BuscarAbonado.PerformClick())
+                          Assert.Equal(16, ab.secciones.configuracionValores.Count)
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Abonado_SinNombreOSinProvinciaNoSeGuarda()
+        Programa.EnUI(Sub()
+                          Dim antes = abonados.Count
+                          Dim titulos = Programa.Respondiendo(Sub(f)
+                                                                 If TypeOf f Is abonadosForm Then
+                                                                     NuevoAbonado(f, "sinnombre", "", True)
+                                                                     CType(f, abonadosForm).Cancelar.PerformClick()
+                                                                     NuevoAbonado(f, "sinprovincia", "luis", False)
+                                                                     f.Close()
+                                                                 Else
+                                                                     Programa.Aceptar(f)
+                                                                 End If
+                                                             End Sub, Sub() Programa.Principal.MenuAbonados.PerformClick())
+                          Assert.Equal({" Abonados", "Atención", "Atención"}, titulos.ToArray())
+                          readAbonados(False)
+                          Assert.Equal(antes, abonados.Count)
+                      End Sub)
+    End Sub
+End Class
