@@ -11,7 +11,7 @@ for proyecto in tests/SyriRa.Tests/SyriRa.Tests.vbproj; do
     dotnet build "$proyecto" -nologo -v q -clp:ErrorsOnly || exit 1
     dll="$(dirname "$proyecto")/bin/Debug/net48/$(basename "${proyecto%.*}").dll"
     salida=$(mktemp)
-    timeout 1200 xvfb-run -a mono "$runner" "$dll" 2>&1 | tee "$salida"
+    timeout 1200 xvfb-run -a mono "$runner" "$dll" -appdomains denied 2>&1 | tee "$salida"
     [ "${PIPESTATUS[0]}" -eq 0 ] || estado=1
     total=$(sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\).*/\1 \2 \3/p' "$salida" | tail -1)
     [ -n "$total" ] || { total="0 1 0"; estado=1; }

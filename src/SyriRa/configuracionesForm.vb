@@ -371,6 +371,7 @@ Public Class configuracionesForm
     End Sub
 
     Private Sub preparaDataGrupos()
+        Call readGruposSecciones(ComboPanel.SelectedItem)
         Call preparaGruposSecciones(DataGruposSecciones, eliminarColumnasGrupos, bSource2, ComboPanel.SelectedItem, False)
 
     End Sub

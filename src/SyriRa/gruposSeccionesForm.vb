@@ -39,7 +39,7 @@ Public Class gruposSeccionesForm
     Private Sub Aceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Aceptar.Click
         For Each resultado In bSource.List
             If CType(resultado, DataRowView)("Leer") Then
-                Dim secciones As String = CType(resultado, DataRowView)("secciones")
+                Dim secciones As String = CType(resultado, DataRowView)("secciones").ToString
                 ' Commas and spaces both separate sections, and empty pieces are dropped, so "1,
                 ' 2,,3" gives "1", "2", "3".
                 Dim seccionesIndividuales() As String = secciones.Split({",", " "}, StringSplitOptions.RemoveEmptyEntries)
@@ -48,7 +48,7 @@ Public Class gruposSeccionesForm
         Next
         For Each resultado In bSource.List
             If CType(resultado, DataRowView)("Escribir") Then
-                Dim secciones As String = CType(resultado, DataRowView)("secciones")
+                Dim secciones As String = CType(resultado, DataRowView)("secciones").ToString
                 Dim seccionesIndividuales() As String = secciones.Split({",", " "}, StringSplitOptions.RemoveEmptyEntries)
                 escribirSecciones.AddRange(seccionesIndividuales)
             End If

@@ -66,7 +66,7 @@ Partial Public Class mainForm
     End Sub
 #End Region
 
-#Region "Usuarios, abonados y acerca de"
+#Region "Usuarios, abonados, configuraciones y acerca de"
     Private Sub MenuUsuarios_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuUsuarios.Click, ToolStripUsuarios.Click
         usersForm.ShowDialog()
     End Sub
@@ -84,6 +84,13 @@ Partial Public Class mainForm
             .Text = " Buscar abonado"
             If .ShowDialog() = DialogResult.OK Then muestraAbonadoSeleccionado()
         End With
+    End Sub
+
+    Private Sub MenuConfiguraciones_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuConfiguraciones.Click, ToolStripConfig.Click
+        configuracionesForm.cargaForm()
+        ' Any Tag but "GRUPOS" opens on the configuration tab.
+        configuracionesForm.Tag = ""
+        configuracionesForm.ShowDialog()
     End Sub
 
     Private Sub MenuAcercaDe_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuAcercaDe.Click

@@ -6,7 +6,7 @@ Public Class ArranqueTests
     <Fact>
     Public Sub Arranque_ExtraeLasBasesCargaLasListasYSoloAceptaLaClaveCorrecta()
         ' The wrong password was answered with the error message, the right one got in.
-        Assert.Equal({" Ingrese usuario y contraseña", "Error de login", " Ingrese usuario y contraseña"}, Programa.intentosLogin.ToArray())
+        Assert.Equal({" Ingrese usuario y contraseña", "Error de login"}, Programa.intentosLogin.ToArray())
         Programa.EnUI(Sub()
                           Assert.True(File.Exists(APP_DB_PATH & "data.mdb"))
                           Assert.True(File.Exists(APP_DB_PATH & "local.mdb"))

@@ -49,23 +49,32 @@ Public Class Programa
     End Sub
 
     ''' <summary>
-    ''' While accion runs, each modal dialog (a form or a message box) is handed to responder,
-    ''' which fills it in and closes it; a dialog still open afterwards is handed again. Returns
-    ''' the titles of the dialogs handed, in order.
+    ''' While accion runs, each modal dialog (a form or a message box) is handed once each time it
+    ''' is shown to responder, which fills it in and closes it. Returns the titles of the dialogs
+    ''' handed, in order.
     ''' </summary>
     Public Shared Function Respondiendo(ByVal responder As Action(Of Form), ByVal accion As Action) As List(Of String)
         Dim vistos As New List(Of String)
         Dim atendidos As New List(Of Form)
+        Dim fallos As New List(Of Exception)
+        Dim oculto As EventHandler = Sub(sender, e) If Not CType(sender, Form).Visible Then atendidos.Remove(sender)
         Dim reloj As New Windows.Forms.Timer With {.Interval = 200}
         AddHandler reloj.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                        If f.Modal AndAlso f.Visible AndAlso Not atendidos.Contains(f) Then
                                            atendidos.Add(f)
                                            vistos.Add(f.Text)
+                                           RemoveHandler f.VisibleChanged, oculto
+                                           AddHandler f.VisibleChanged, oculto
                                            ' Run outside the tick, so that a dialog it opens is answered too.
                                            f.BeginInvoke(Sub()
-                                                             responder(f)
-                                                             If f.DialogResult = DialogResult.None Then atendidos.Remove(f)
+                                                             Try
+                                                                 responder(f)
+                                                             Catch ex As Exception
+                                                                 ' Closed, so that the failure is reported instead of waiting.
+                                                                 fallos.Add(ex)
+                                                                 f.DialogResult = DialogResult.Cancel
+                                                             End Try
                                                          End Sub)
                                            Return
                                        End If
@@ -77,6 +86,7 @@ Public Class Programa
         Finally
             reloj.Stop()
         End Try
+        If fallos.Count > 0 Then Throw New Exception(fallos(0).ToString(), fallos(0))
         Return vistos
     End Function
 
@@ -111,11 +121,13 @@ Public Class Programa
         Dim dialogo = TryCast(f, loginForm)
         If dialogo Is Nothing Then
             Aceptar(f)
-        Else
+            Return
+        End If
+        Do
             dialogo.TextUsuario.Text = "admin"
             dialogo.TextPass.Text = claves.Dequeue()
             dialogo.Aceptar.PerformClick()
-        End If
+        Loop While dialogo.DialogResult = DialogResult.None AndAlso claves.Count > 0
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
