@@ -53,6 +53,7 @@ Partial Public Class mainForm
         ComboModoEnlace.SelectedItem = modosEnlaceToString(configModule.modoEnlace)
         ComboComm.Items.AddRange(buscaPuertos())
         ComboComm.SelectedItem = numeroCOMM
+        NumericUDP.Value = puertoUDP
 
         loaded = True
     End Sub
@@ -134,6 +135,73 @@ Partial Public Class mainForm
 #End Region
 
 #Region "Enlace con la central"
+    Private Sub ComboEnlace_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboEnlace.SelectedIndexChanged
+        If loaded Then configModule.tipoEnlace = tiposEnlaceFromString(ComboEnlace.Text)
+    End Sub
+
+    Private Sub ComboModoEnlace_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboModoEnlace.SelectedIndexChanged
+        If loaded Then configModule.modoEnlace = modosEnlaceFromString(ComboModoEnlace.Text)
+    End Sub
+
+    Private Sub ComboComm_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboComm.SelectedIndexChanged
+        If loaded Then numeroCOMM = ComboComm.Text
+    End Sub
+
+    Private Sub NumericUDP_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumericUDP.ValueChanged
+        If loaded Then puertoUDP = NumericUDP.Value
+    End Sub
+
+    Private Sub PictureRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureRefresh.Click
+        ComboComm.Items.Clear()
+        ComboComm.Items.AddRange(buscaPuertos())
+        ComboComm.SelectedItem = numeroCOMM
+    End Sub
+
+    ''' <summary>
+    ''' Connects to the selected subscriber's panel over the chosen link, or closes the link that is
+    ''' up (the state change then calls desconectar).
+    ''' </summary>
+    Private Sub BotonConectar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BotonConectar.Click
+        If modemIns.estadoModem <> modem.estadosModem.DESCONECTADO Then
+            cierraModem()
+            Return
+        End If
+        If abonadoSeleccionado Is Nothing Then
+            MsgBox("Debe seleccionar un abonado.", MsgBoxStyle.Information, "Atención")
+            Return
+        End If
+        modemIns.tipoEnlace = CType(configModule.tipoEnlace, modem.tiposEnlace)
+        conectar()
+    End Sub
+
+    ''' <summary>
+    ''' The keypad-interface link: the interface answers the "AT@L" probe and its lines are passed
+    ''' on raw.
+    ''' </summary>
+    Private Sub BotonTeclado_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BotonTeclado.Click
+        If modemIns.estadoModem <> modem.estadosModem.DESCONECTADO Then
+            cierraModem()
+            Return
+        End If
+        modemIns.tipoEnlace = modem.tiposEnlace.INTERFAZ_TECLADO
+        conectar()
+    End Sub
+
+    Private Sub conectar()
+        modemIns.codigoAcceso = leeCodigoProgramador()
+        mandarComandos.Clear()
+        BotonConectar.Text = "Desconectar"
+        BotonConectar.Image = ImageConexion.Images("desconectar")
+        ComboEnlace.Enabled = False
+        ComboModoEnlace.Enabled = False
+        ComboComm.Enabled = False
+        NumericUDP.Enabled = False
+        If Not conectaModem() Then
+            MsgBox("No se puede abrir el enlace con la central!", MsgBoxStyle.Exclamation, "Error")
+            desconectar()
+        End If
+    End Sub
+
     ''' <summary>
     ''' Stops the link and leaves the monitor as it is before connecting.
     ''' </summary>
@@ -161,6 +229,62 @@ Partial Public Class mainForm
 
     Public Sub checkBotonComandoUDP()
         BotonComandoUDP.Enabled = True
+    End Sub
+
+    Private Sub BotonArmar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BotonArmar.Click
+        agregarComando("ARMAR")
+    End Sub
+
+    Private Sub BotonDesarmar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BotonDesarmar.Click
+        agregarComando("DESARMAR")
+    End Sub
+
+    Private Sub BotonPanico_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BotonPanico.Click
+        agregarComando("PANICO")
+    End Sub
+
+    Private Sub botonLeerHora_Click(ByVal sender As Object, ByVal e As EventArgs) Handles botonLeerHora.Click
+        agregarComando("LEER_HORA")
+    End Sub
+
+    Private Sub botonEscribirHora_Click(ByVal sender As Object, ByVal e As EventArgs) Handles botonEscribirHora.Click
+        agregarComando("ESCRIBIR_HORA")
+    End Sub
+
+    ''' <summary>
+    ''' Each click toggles zone N in the mask to send, which starts from the zones the panel
+    ''' reported excluded; the LED shows the pending state until the mask is sent.
+    ''' </summary>
+    Private Sub ProgramarExclusion_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ProgramarExclusion1.Click, ProgramarExclusion2.Click, ProgramarExclusion3.Click, ProgramarExclusion4.Click, ProgramarExclusion5.Click, ProgramarExclusion6.Click, ProgramarExclusion7.Click, ProgramarExclusion8.Click, ProgramarExclusion9.Click, ProgramarExclusion10.Click, ProgramarExclusion11.Click, ProgramarExclusion12.Click, ProgramarExclusion13.Click, ProgramarExclusion14.Click, ProgramarExclusion15.Click, ProgramarExclusion16.Click
+        Dim n As Integer = Val(CType(sender, Control).Name.Substring("ProgramarExclusion".Length))
+        If Not mandarComandos.Contains("EXCLUIR_ZONAS") Then
+            zonaExluir = zonaExcluidas
+            agregarComando("EXCLUIR_ZONAS")
+        End If
+        zonaExluir = zonaExluir Xor CUShort(1 << (n - 1))
+        CType(sender, PictureBox).BackgroundImage = If((zonaExluir And (1 << (n - 1))) <> 0, My.Resources.led_yellow, My.Resources.led_off)
+    End Sub
+
+    Private Sub ProgramarPGM_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ProgramarPGM1.Click, ProgramarPGM2.Click, ProgramarPGM3.Click, ProgramarPGM4.Click, ProgramarPGM5.Click, ProgramarPGM6.Click, ProgramarPGM7.Click, ProgramarPGM8.Click
+        Dim n As Integer = Val(CType(sender, Control).Name.Substring("ProgramarPGM".Length))
+        pgmProgramar = pgmProgramar Xor CByte(1 << (n - 1))
+        CType(sender, PictureBox).BackgroundImage = If((pgmProgramar And (1 << (n - 1))) <> 0, My.Resources.led_yellow, My.Resources.led_off)
+        If Not mandarComandos.Contains("PROGRAMAR_PGM") Then agregarComando("PROGRAMAR_PGM")
+    End Sub
+
+    Private Sub ProgramarParticion_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ProgramarParticion1.Click, ProgramarParticion2.Click, ProgramarParticion3.Click, ProgramarParticion4.Click
+        partProgram = Val(CType(sender, Control).Name.Substring("ProgramarParticion".Length))
+        CType(sender, PictureBox).BackgroundImage = My.Resources.led_yellow
+        If Not mandarComandos.Contains("PROGRAMAR_PARTICION") Then agregarComando("PROGRAMAR_PARTICION")
+    End Sub
+
+    ''' <summary>
+    ''' Drops what is queued; the next reply goes back to polling the status.
+    ''' </summary>
+    Private Sub PictureCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureCancel.Click
+        mandarComandos.Clear()
+        ProgressIO.Value = 0
+        LeerEventos.Enabled = True
     End Sub
 #End Region
 
