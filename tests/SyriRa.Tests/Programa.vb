@@ -95,6 +95,11 @@ Public Class Programa
         f.DialogResult = DialogResult.Yes
     End Sub
 
+    ' A click on a control that has no PerformClick.
+    Public Shared Sub Clic(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     ' Runs a private handler of a form, as the control's event would.
     Public Shared Sub Evento(ByVal f As Object, ByVal nombre As String, ByVal e As EventArgs)
         f.GetType().GetMethod(nombre, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Nothing, e})
