@@ -113,4 +113,63 @@ Public Class EnlaceTests
             Programa.EnUI(Sub() If modemIns.estadoModem <> modem.estadosModem.DESCONECTADO Then cierraModem())
         End Try
     End Sub
+    ' A reply frame as a panel sends it: letter-coded bytes and their checksum.
+    Private Shared Function Trama(ByVal ParamArray bytes As Integer()) As String
+        Dim todos = bytes.Concat({(256 - bytes.Sum() Mod 256) Mod 256})
+        Return ":" & String.Concat(todos.Select(Function(b) Chr(&H41 + (b >> 4)) & Chr(&H41 + (b And &HF)))) & vbCr
+    End Function
+
+    <Fact>
+    Public Sub Tramas_CodificadasConChecksum_LaMalaSeDescarta_YLaColaSoloAvanzaConLaRespuestaEsperada()
+        Using par As New UdpClient(0)
+            Dim central As New IPEndPoint(IPAddress.Loopback, PUERTO)
+            ' The program answers from the UI thread, which keeps pumping meanwhile.
+            Dim recibir = Function()
+                              Esperar(Function() par.Available > 0)
+                              Return Text.Encoding.ASCII.GetString(par.Receive(New IPEndPoint(IPAddress.Any, 0)))
+                          End Function
+            Dim enviar = Sub(t As String) par.Send(Text.Encoding.ASCII.GetBytes(t), t.Length, central)
+            Try
+                Programa.EnUI(Sub()
+                                  Conectar()
+                                  With Programa.Principal
+                                      enviar("CONNECT IP" & vbCr)
+                                      Esperar(Function() .StatusComunicacion.Text = "UDP: conectado")
+                                      ' Read the time: code 0800, model 03, command 0A; 08+00+03+0A+EB = 100.
+                                      Assert.Equal(":AIAAADAKOL" & vbCr, recibir())
+
+                                      Dim buena As String = Trama(&HA, 5, 10, 20, 6, 24)
+                                      enviar(buena.Substring(0, buena.Length - 2) & If(buena.EndsWith("A" & vbCr), "B", "A") & vbCr)
+                                      ' A frame whose checksum fails is dropped.
+                                      For i = 1 To 20 : Application.DoEvents() : Threading.Thread.Sleep(10) : Next
+                                      Assert.Equal("Leyendo hora...", .LabelHora.Text)
+
+                                      ' A valid status reply while the time is expected: shown, but the time read is sent again.
+                                      enviar(Trama(&H2, &H5, &H0, &H2, &H1, &H0, &H0, &H1, &H98, &H41, &H2))
+                                      Esperar(Function() Led(.ZonaViolada1) = Color.Red)
+                                      Assert.Equal(":AIAAADAKOL" & vbCr, recibir())
+                                      Assert.Equal({Color.Red, Color.Gray, Color.Red}, {Led(.ZonaViolada1), Led(.ZonaViolada2), Led(.ZonaViolada3)})
+                                      Assert.Equal({Color.Yellow, Color.Yellow}, {Led(.ZonaExcluida2), Led(.ZonaExcluida9)})
+                                      Assert.Equal({Color.Red, Color.Lime, Color.Red, Color.Lime, Color.Lime}, {Led(.Panel_Armado), Led(.Panel_Listo), Led(.Panel_Sistema), Led(.PGM2), Led(.PGM3)})
+                                      Assert.Equal(Color.Lime, Led(.Particion3))
+
+                                      ' The expected reply advances the queue to the status read.
+                                      enviar(Trama(&HA, 5, 10, 20, 6, 24))
+                                      Esperar(Function() .LabelHora.Text = "20/6/24, 10:05hs.")
+                                      Assert.Equal(":AIAAADACPD" & vbCr, recibir())
+                                      enviar(Trama(&H2, 0, 0, 0, 0, 0, 0, 0, 8))
+                                      ' With the queue empty the program polls the status, then the faults.
+                                      Assert.Equal(":AIAAADACPD" & vbCr, recibir())
+                                      enviar(Trama(&H2, 0, 0, 0, 0, 0, 0, 0, 8))
+                                      Assert.Equal(":AIAAADAMOJ" & vbCr, recibir())
+                                      enviar(Trama(&HC, &H5, &H80, 0, 0, 0, 0, 0, &H28))
+                                      Esperar(Function() Led(.Falla3) = Color.Red)
+                                      Assert.Equal({Color.Red, Color.Gray, Color.Red, Color.Red, Color.Red}, {Led(.Falla1), Led(.Falla2), Led(.Falla3), Led(.Falla16), Led(.Panel_Fallas)})
+                                  End With
+                              End Sub)
+            Finally
+                Programa.EnUI(Sub() If modemIns.estadoModem <> modem.estadosModem.DESCONECTADO Then Desconectar())
+            End Try
+        End Using
+    End Sub
 End Class
