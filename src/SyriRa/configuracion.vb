@@ -174,7 +174,7 @@ Public Class configuracion
                         End If
 
                         If Not confVal Is Nothing Then
-                            If k < lista.Count - 1 Then
+                            If k < lista.Count Then
                                 confVal.valor = lista.Item(k)
                             End If
                         End If

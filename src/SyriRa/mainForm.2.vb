@@ -227,6 +227,15 @@ Partial Public Class mainForm
         NumericUDP.Enabled = True
     End Sub
 
+    ''' <summary>
+    ''' Replies that arrive while the window is disabled are dropped (modComunicaciones), and
+    ''' under Mono a modal dialog disables the window: once it is enabled again the command in
+    ''' flight is sent again, so the link goes on.
+    ''' </summary>
+    Private Sub mainForm_EnabledChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.EnabledChanged
+        If Enabled AndAlso modemIns.estadoModem = modem.estadosModem.CONECTADO Then modemIns.repiteUltimoComando()
+    End Sub
+
     Public Sub checkBotonComandoUDP()
         BotonComandoUDP.Enabled = True
     End Sub
@@ -289,6 +298,109 @@ Partial Public Class mainForm
 #End Region
 
 #Region "Secciones y eventos del abonado"
+    ''' <summary>
+    ''' Queues a read or a write of each section, in ascending posicion so that neighbours merge.
+    ''' </summary>
+    Private Sub encolaSecciones(ByVal ids As IEnumerable(Of Integer), ByVal escribir As Boolean)
+        If abonadoSeleccionado Is Nothing Then Return
+        Dim pan As panel = panel.findPanelById(paneles, abonadoSeleccionado.id_panel)
+        If pan Is Nothing Then Return
+        For Each sec As seccion In pan.secciones.Where(Function(x) ids.Contains(x.id_seccion)).OrderBy(Function(x) x.posicion)
+            If escribir Then
+                agregarComando("ESCRIBIR_SECCION:" & sec.id_seccion & ":" & abonadoSeleccionado.secciones.dataSeccionToString(sec, True))
+            Else
+                agregarComando("LEER_SECCION:" & sec.id_seccion)
+            End If
+        Next
+    End Sub
+
+    ' Ids of the grid rows (as filtered) whose column is ticked, or of every row.
+    Private Function seccionesDeLaGrilla(ByVal columna As String) As List(Of Integer)
+        Dim ids As New List(Of Integer)
+        For Each fila As DataRowView In bSourceSecciones.List
+            If columna = "" OrElse fila(columna) = True Then ids.Add(fila("id_seccion"))
+        Next
+        Return ids
+    End Function
+
+    Private Sub LeerTodo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LeerTodo.Click
+        If panelSeleccionado IsNot Nothing Then encolaSecciones(panelSeleccionado.secciones.Select(Function(x) x.id_seccion), False)
+    End Sub
+
+    Private Sub EscribirTodo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EscribirTodo.Click
+        If panelSeleccionado IsNot Nothing Then encolaSecciones(panelSeleccionado.secciones.Select(Function(x) x.id_seccion), True)
+    End Sub
+
+    Private Sub LeerSeleccionado_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LeerSeleccionado.Click
+        encolaSecciones(seccionesDeLaGrilla("Leer"), False)
+    End Sub
+
+    Private Sub EscribirSeleccionado_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EscribirSeleccionado.Click
+        encolaSecciones(seccionesDeLaGrilla("Escribir"), True)
+    End Sub
+
+    Private Sub BotonGruposSecciones_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BotonGruposSecciones.Click
+        If abonadoSeleccionado Is Nothing Then Return
+        gruposSeccionesForm.preparaForm()
+        If gruposSeccionesForm.ShowDialog() = DialogResult.OK Then
+            encolaSecciones(leerSecciones.Select(Function(x) CInt(Val(x))), False)
+            encolaSecciones(escribirSecciones.Select(Function(x) CInt(Val(x))), True)
+        End If
+    End Sub
+
+    Private Sub DataSecciones_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles DataSecciones.CellBeginEdit
+        If DataSecciones.Columns(e.ColumnIndex).HeaderText.ToUpper = "LEER" Then
+            DataSecciones.Rows(e.RowIndex).Cells("Escribir").Value = False
+            DataSecciones.Rows(e.RowIndex).Cells("Leer").Value = Not (DataSecciones.Rows(e.RowIndex).Cells("Leer").Value)
+        ElseIf DataSecciones.Columns(e.ColumnIndex).HeaderText.ToUpper = "ESCRIBIR" Then
+            DataSecciones.Rows(e.RowIndex).Cells("Leer").Value = False
+            DataSecciones.Rows(e.RowIndex).Cells("Escribir").Value = Not (DataSecciones.Rows(e.RowIndex).Cells("Escribir").Value)
+        End If
+        e.Cancel = True
+    End Sub
+
+    ''' <summary>
+    ''' Edits the subscriber's own values of the section in seccionForm.
+    ''' </summary>
+    Private Sub DataSecciones_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles DataSecciones.DoubleClick
+        If DataSecciones.SelectedRows.Count < 1 OrElse abonadoSeleccionado Is Nothing Then Return
+        panelSeleccionado = panel.findPanelById(paneles, abonadoSeleccionado.id_panel)
+        If panelSeleccionado Is Nothing Then Return
+        seccionSeleccionada = seccion.findSeccionById(panelSeleccionado.secciones, DataSecciones.SelectedRows(0).DataBoundItem("id_seccion"))
+        configuracionSeleccionada = configuracion.findConfiguracionById(configuraciones, abonadoSeleccionado.id_configuracion)
+        With seccionForm
+            .usaConfiguracionAbonado = True
+            .preparaForm(True)
+            .ShowDialog()
+        End With
+    End Sub
+
+    Private Sub TextFiltro_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextFiltro.KeyDown
+        If e.KeyCode = Keys.Enter AndAlso bSourceSecciones.DataSource IsNot Nothing Then
+            e.Handled = True
+            bSourceSecciones.Filter = "id_seccion=" & Val(TextFiltro.Text) & " OR descripcion LIKE '%" & TextFiltro.Text.Replace("'", "''") & "%'"
+        End If
+    End Sub
+
+    Private Sub LeerEventos_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LeerEventos.Click
+        LeerEventos.Enabled = False
+        agregarComando("LEER_EVENTOS")
+    End Sub
+
+    ''' <summary>
+    ''' On connect the sections and events tabs are marked "RD": their grid is rebuilt when shown.
+    ''' </summary>
+    Private Sub TabPanel_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TabPanel.SelectedIndexChanged
+        If CStr(TabPanel.SelectedTab.Tag) <> "RD" Then Return
+        TabPanel.SelectedTab.Tag = ""
+        If TabPanel.SelectedTab Is TabPageSecciones Then
+            preparaSecciones(DataSecciones, eliminarColumnasSecciones, bSourceSecciones, panelSeleccionado, True)
+            acomodaColumnas(DataSecciones, eliminarColumnasSecciones)
+        ElseIf TabPanel.SelectedTab Is TabPageEventos Then
+            actualizaListaEventos()
+        End If
+    End Sub
+
     ''' <summary>
     ''' ids is one section id or several joined by "/" (a merged read or write).
     ''' </summary>

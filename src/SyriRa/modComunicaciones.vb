@@ -183,20 +183,24 @@ Module modComunicaciones
                     pan = panel.findPanelById(paneles, abonadoSeleccionado.id_panel)
 
                     If pan IsNot Nothing Then
-                        ' The reply carries no address, so the section is matched by the start
-                        ' address of the last read sent. For a grouped read this is the first
-                        ' section's address, and the whole merged data is passed with it.
-                        sec = seccion.findSeccionByAddress(pan.secciones, ultimaDireccionLeida)
+                        ' Eliminamos los caracteres de la cabecera :00
+                        datos = datos.Remove(0, 3)
 
-                        ' Si encontramos la seccion
-                        If sec IsNot Nothing Then
-                            ' Eliminamos los caracteres de la cabecera :00
-                            datos = datos.Remove(0, 3)
+                        ' Eliminamos los caracteres de la cola XX
+                        datos = datos.Remove(datos.Length - 2, 2)
 
-                            ' Eliminamos los caracteres de la cola XX
-                            datos = datos.Remove(datos.Length - 2, 2)
-                            abonadoSeleccionado.secciones.cargaDataSeccion(datos, sec, True)
-                        End If
+                        ' The reply carries no address: it holds the sections of the last read, the
+                        ' ones named in ultimaSeccionLeida, one after the other, each with its own
+                        ' bytes (types 4 and 5 count their length in hex characters).
+                        For Each id As String In ultimaSeccionLeida.Split("/"c)
+                            sec = seccion.findSeccionById(pan.secciones, Val(id))
+                            If sec Is Nothing Then Exit For
+                            Dim largo As Integer = sec.longitud
+                            If sec.tipo = 4 Or sec.tipo = 5 Then largo = largo / 2
+                            If datos.Length < largo * 2 Then Exit For
+                            abonadoSeleccionado.secciones.cargaDataSeccion(datos.Substring(0, largo * 2), sec, True)
+                            datos = datos.Substring(largo * 2)
+                        Next
                     End If
                 End If
 
