@@ -7,7 +7,7 @@ export MONO_IOMAP=all
 paquetes=$(dotnet nuget locals global-packages -l | sed 's/^[^:]*: *//')
 runner="$paquetes/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 pasados=0; fallados=0; estado=0
-for proyecto in tests/SyriRa.Tests/SyriRa.Tests.vbproj; do
+for proyecto in tests/SyriRa.Tests/SyriRa.Tests.vbproj tests/Form1.Tests/Form1.Tests.csproj; do
     dotnet build "$proyecto" -nologo -v q -clp:ErrorsOnly || exit 1
     dll="$(dirname "$proyecto")/bin/Debug/net48/$(basename "${proyecto%.*}").dll"
     salida=$(mktemp)
