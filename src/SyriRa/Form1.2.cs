@@ -1298,7 +1298,9 @@ namespace SyriRa
 
         private void buttonPGMSend_Click(object sender, EventArgs e)
         {
-
+            for (int pgm = 1; pgm <= 8; pgm++)
+                setPgm(pgm);
+            updateAllPgm();
         }
         private void updateProgInfo()
         {

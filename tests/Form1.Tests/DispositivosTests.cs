@@ -1,0 +1,220 @@
+using System;
+using System.IO;
+using System.Windows.Forms;
+using PrisaVik;
+using SyriRa;
+using Xunit;
+
+/// <summary>
+/// Device jobs run from Form1 against the relay and CR800 stand-in on loopback.
+/// </summary>
+[Collection("Form1")]
+public class DispositivosTests
+{
+    static int nextPort = 10310;
+
+    // A relay with two devices (one with a key), and Form1 opened on a list naming both and
+    // connected to the relay.
+    static Form1 Connect(out RelayCR800 relay, out DispositivoCR800 plain, out DispositivoCR800 keyed)
+    {
+        int port = nextPort++;
+        relay = new RelayCR800(port);
+        plain = relay.AddDevice("CR800-0001", 0);
+        keyed = relay.AddDevice("CR800-0002", 0x1A2B);
+        relay.Start();
+
+        string dir = Ui.NewFolder();
+        var list = new ListaEquiposCR800();
+        list.list.Add(new EquipoCR800 { uid = "CR800-0001", name = "Casa" });
+        list.list.Add(new EquipoCR800 { uid = "CR800-0002", name = "Oficina", criptoKey = 0x1A2B, encripted = true });
+        string eqFile = Path.Combine(dir, "equipos.xlsx");
+        Assert.True(list.saveToExcel(eqFile));
+        Assert.True(new SyriRaSetup { serverIpUrl = "127.0.0.1", serverPort = port, uid = "cliente", eqFile = eqFile, progFolder = dir }.save());
+        var form = new Form1();
+        form.Show();
+        Ui.Click(form, "buttonConnect");
+        Assert.StartsWith("Conectado ID=", Ui.Text(form, "labelCon"));
+        return form;
+    }
+
+    static void ConnectDevice(Form1 form)
+    {
+        Ui.Click(form, "buttonEqConnect");
+        Assert.True(Ui.Get<CheckBox>(form, "checkBoxEqCon").Checked);
+    }
+
+    [Fact]
+    public void Conexion_AUnEquipoSinClaveYAOtroConClave()
+    {
+        Ui.Run(() =>
+        {
+            var form = Connect(out var relay, out _, out _);
+            try
+            {
+                ConnectDevice(form);
+                Assert.Equal("Casa conectado", Ui.Text(form, "ledEqConn"));
+                Assert.Equal("2.4.1", Ui.Text(form, "textBoxEqFwVer"));
+                Ui.Click(form, "buttonEqNext");
+                ConnectDevice(form);
+                Assert.Equal("Oficina conectado", Ui.Text(form, "ledEqConn"));
+
+                // Raw command, encrypted both ways.
+                Ui.SetText(form, "textBoxCmd", "STSZ");
+                Ui.Click(form, "buttonCmdSend");
+                Assert.Equal("STSZ:2", Ui.Text(form, "textBoxCmdResp"));
+            }
+            finally { form.Close(); relay.Stop(); }
+        });
+    }
+
+    [Fact]
+    public void Control_EstadoAnulacionArmadoPgmYHora()
+    {
+        Ui.Run(() =>
+        {
+            var form = Connect(out var relay, out var device, out _);
+            try
+            {
+                ConnectDevice(form);
+                Ui.Click(form, "buttonUpdStatus");
+                Assert.Equal("Zonas ?", Ui.Text(form, "buttonArmStatus"));
+                Assert.Equal("3", Ui.Text(form, "textBoxFailures"));
+
+                // Zone 2 is open: bypassed, the device is ready and arms away with the user code.
+                Ui.Click(form, "ledZ2");
+                Ui.Click(form, "buttonZSend");
+                Assert.Equal(2u, device.Bypass);
+                Assert.Equal("Lista", Ui.Text(form, "buttonArmStatus"));
+                Ui.SetText(form, "textBoxUserKey", "1234");
+                Ui.Click(form, "buttonArmDarm");
+                Assert.Equal("ARM-AWAY", device.Arm);
+                Assert.Equal("Ausente", Ui.Text(form, "buttonArmStatus"));
+                Ui.Click(form, "buttonArmDarm");
+                Assert.Equal("", device.Arm);
+
+                Ui.Click(form, "ledPgm3");
+                Assert.Equal(4u, device.Pgms);
+                device.Pgms = 0;
+                Ui.Click(form, "buttonPGMSend");
+                Assert.Equal(4u, device.Pgms);
+
+                Ui.Click(form, "buttonSetDateTime");
+                Assert.True(Math.Abs(device.ClockOffset.TotalSeconds) < 5);
+                Assert.StartsWith(DateTime.Now.ToString("dd/MM/yyyy"), Ui.Text(form, "textBoxDateTime"));
+            }
+            finally { form.Close(); relay.Stop(); }
+        });
+    }
+
+    [Fact]
+    public void Eventos_Bateria_FotaYControlRemoto()
+    {
+        Ui.Run(() =>
+        {
+            var form = Connect(out var relay, out var device, out _);
+            try
+            {
+                ConnectDevice(form);
+                Ui.SetText(form, "textBoxNEvents", "5");
+                Ui.Click(form, "buttonReadEvents");
+                string[] lines = Ui.Text(form, "textBoxEventListing").Split(new[] { "\r\n" }, StringSplitOptions.RemoveEmptyEntries);
+                Assert.Equal(3, lines.Length);
+                Assert.Contains("1-FAIL (BAT)", lines[1]);
+
+                Ui.Click(form, "buttonUpdBat");
+                Assert.Equal("13.8 V", Ui.Text(form, "textBoxBatVin"));
+
+                Ui.Click(form, "buttonUpdFotaInfo");
+                Assert.Equal("2.4.1 Original", Ui.Text(form, "textBoxFotaInfoA"));
+
+                // Teach slot 50: the device learns a code at the next poll.
+                Ui.SetText(form, "textBoxCtrlTeach", "50");
+                Ui.Answering(() => Ui.Click(form, "buttonCtrlsTeach"));
+                Assert.True(device.Controls.ContainsKey(50));
+            }
+            finally { form.Close(); relay.Stop(); }
+        });
+    }
+    [Fact]
+    public void Programacion_TodoAArchivo_UnaSeccionEscritaYLeidaDeNuevo()
+    {
+        Ui.Run(() =>
+        {
+            var form = Connect(out var relay, out var device, out _);
+            try
+            {
+                ConnectDevice(form);
+                var boxes = Ui.Answering(() => Ui.Click(form, "buttonProgUpload"));
+                Assert.Equal(new[] { "OK" }, boxes);
+                Assert.Equal("7", Ui.Text(form, "textBoxProgInfoNSec"));
+                var saved = new ProgSections();
+                Assert.True(saved.loadFromExcel(Path.Combine(Environment.CurrentDirectory, "PRG_CR800-0001")));
+                Assert.Equal(7, saved.sections.Count);
+
+                Ui.SetText(form, "textBoxProgSecNum", "005");
+                Assert.Equal("0AFF", Ui.Text(form, "textBoxProgSecVal"));
+                Ui.SetText(form, "textBoxProgSecVal", "1234");
+                Ui.Click(form, "buttonProgSecDownload");
+                Assert.Equal("1234", device.Sections[5].value);
+
+                device.Sections[5] = ("HEX_DIGIT", 2, "ABCD");
+                Ui.Click(form, "buttonProgSecUpload");
+                Assert.Equal("ABCD", Ui.Text(form, "textBoxProgSecVal"));
+
+                // A value of the wrong format is refused before anything is sent.
+                Ui.SetText(form, "textBoxProgSecVal", "XYZ");
+                Assert.Equal(new[] { "Error" }, Ui.Answering(() => Ui.Click(form, "buttonProgSecDownload")));
+                Assert.Equal("ABCD", device.Sections[5].value);
+            }
+            finally { form.Close(); relay.Stop(); }
+        });
+    }
+
+    [Fact]
+    public void Relay_UidDesconocidoNoConecta_YSinLugarNoDaId()
+    {
+        Ui.Run(() =>
+        {
+            var form = Connect(out var relay, out _, out _);
+            try
+            {
+                Ui.Click(form, "buttonEqAbm1");
+                Ui.SetText(form, "textBoxEqUid", "NO-EXISTE");
+                Ui.Answering(() => Ui.Click(form, "buttonEqAbm2"), DialogResult.Yes);
+                Assert.Equal(new[] { "Error" }, Ui.Answering(() => Ui.Click(form, "buttonEqConnect")));
+                Assert.False(Ui.Get<CheckBox>(form, "checkBoxEqCon").Checked);
+
+                for (int i = 0; i < RelayCR800.MaxIds; i++) Ui.Click(form, "buttonConnect");
+                Assert.Equal("", Ui.Text(form, "labelCon"));
+            }
+            finally { form.Close(); relay.Stop(); }
+        });
+    }
+
+    [Fact]
+    public void Fota_BloquesHastaElFinal_ElDispositivoPideElQueSigue()
+    {
+        byte[] image = new byte[300];
+        new Random(7).NextBytes(image);
+        var device = new DispositivoCR800("CR800-0009", 0);
+        var fwu = new FwUpdate { fwuStream = new MemoryStream(image) };
+
+        Assert.Equal("FWUB:0128,000300", fwu.startCmd());
+        string status = device.Answer("FWUB:0128,000300");
+        Assert.Equal(FwUpdate.fwuStatus.SEND_NEXT, fwu.procFwuStatus(status));
+        // A block the device did not take is sent again: it answers with the block it expects.
+        string first = fwu.nextBlockCmd();
+        device.Answer(first);
+        Assert.Equal(FwUpdate.fwuStatus.SEND_NEXT, fwu.procFwuStatus("FWU:128,3,1,128,0"));
+        Assert.Equal(FwUpdate.fwuStatus.SEND_FAIL, fwu.procFwuStatus("FWU:64,3,1,128,0"));
+        FwUpdate.fwuStatus st;
+        do
+        {
+            string cmd = fwu.nextBlockCmd();
+            st = fwu.procFwuStatus(device.Answer(cmd));
+        } while (st == FwUpdate.fwuStatus.SEND_NEXT);
+        Assert.Equal(FwUpdate.fwuStatus.FINISHED_OK, st);
+        Assert.Equal(image, device.Firmware);
+        Assert.Equal(FwUpdate.fwuStatus.CHEK_FAIL, new FwUpdate { fwuOn = true, fwuTotalBlk = 3 }.procFwuStatus("FWU:128,3,3,0,0"));
+    }
+}
