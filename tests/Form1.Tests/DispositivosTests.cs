@@ -126,11 +126,43 @@ public class DispositivosTests
 
                 Ui.Click(form, "buttonUpdFotaInfo");
                 Assert.Equal("2.4.1 Original", Ui.Text(form, "textBoxFotaInfoA"));
+            }
+            finally { form.Close(); relay.Stop(); }
+        });
+    }
 
+    [Fact]
+    public void ControlesRemotos_AprendidoLeidoAArchivoBorradoYVueltoAEscribir()
+    {
+        Ui.Run(() =>
+        {
+            var form = Connect(out var relay, out var device, out _);
+            try
+            {
+                ConnectDevice(form);
                 // Teach slot 50: the device learns a code at the next poll.
                 Ui.SetText(form, "textBoxCtrlTeach", "50");
                 Ui.Answering(() => Ui.Click(form, "buttonCtrlsTeach"));
-                Assert.True(device.Controls.ContainsKey(50));
+                string code = device.Controls[50];
+
+                Ui.SetText(form, "textBoxCtrlFrom", "50");
+                Ui.SetText(form, "textBoxCtrlTo", "51");
+                Assert.Equal(new[] { "OK" }, Ui.Answering(() => Ui.Click(form, "buttonCtrlsUpld")));
+                var saved = new remoteControls();
+                Assert.True(saved.loadFromExcel(Path.Combine(Environment.CurrentDirectory, "PRG_CR800-0001_RCC")));
+                Assert.Equal(code, saved.getCode(50));
+
+                // Erased in the device, then written back from the file.
+                Ui.Answering(() => Ui.Click(form, "buttonCtrlsDelete"), DialogResult.OK);
+                Assert.False(device.Controls.ContainsKey(50));
+                Ui.Click(form, "button1");
+                Assert.Equal(new[] { "RCC Download", "OK" }, Ui.Answering(() => Ui.Click(form, "buttonCtrlsDwnLoad"), DialogResult.OK, DialogResult.OK));
+                Assert.Equal(code, device.Controls[50]);
+
+                // The next slot is free.
+                Ui.Click(form, "buttonCtrlInc");
+                Assert.Equal("51", Ui.Text(form, "textBoxCtrlTeach"));
+                Assert.False(device.Controls.ContainsKey(51));
             }
             finally { form.Close(); relay.Stop(); }
         });
