@@ -1,4 +1,5 @@
 using System;
+using System.Linq;
 using System.IO;
 using System.Windows.Forms;
 using PrisaVik;
@@ -248,5 +249,59 @@ public class DispositivosTests
         Assert.Equal(FwUpdate.fwuStatus.FINISHED_OK, st);
         Assert.Equal(image, device.Firmware);
         Assert.Equal(FwUpdate.fwuStatus.CHEK_FAIL, new FwUpdate { fwuOn = true, fwuTotalBlk = 3 }.procFwuStatus("FWU:128,3,3,0,0"));
+    }
+    [Fact]
+    public void Fota_DesdeElFormulario_ConUnBinChicoHastaElFinal()
+    {
+        Ui.Run(() =>
+        {
+            var form = Connect(out var relay, out var device, out _);
+            try
+            {
+                ConnectDevice(form);
+                byte[] image = new byte[300];
+                new Random(3).NextBytes(image);
+                string bin = Path.Combine(Environment.CurrentDirectory, "cr800.bin");
+                File.WriteAllBytes(bin, image);
+                var boxes = Ui.AnsweringFile(() => Ui.Click(form, "buttonFotaStart"), bin);
+                Assert.Equal("FOTA", boxes.Last());
+                Assert.Equal(image, device.Firmware);
+                Ui.Click(form, "buttonUpdFotaInfo");
+                Assert.Equal("2.4.1 Actualizada", Ui.Text(form, "textBoxFotaInfoA"));
+            }
+            finally { form.Close(); relay.Stop(); }
+        });
+    }
+    [Fact]
+    public void Programacion_PlantillaGuardadaYCargada_SeEscribeTodaYSeLeeDeNuevo()
+    {
+        Ui.Run(() =>
+        {
+            var form = Connect(out var relay, out var device, out _);
+            try
+            {
+                ConnectDevice(form);
+                Ui.Answering(() => Ui.Click(form, "buttonProgUpload"));
+                string template = Path.Combine(Environment.CurrentDirectory, "plantilla.xlsx");
+                Ui.AnsweringFile(() => Ui.Click(form, "buttonProgSaveTemplate"), template);
+                Assert.True(File.Exists(template));
+
+                // The device changes; the template is loaded and all of it written back.
+                device.Sections[1] = ("HEX_BYTE", 2, "FF,FF");
+                device.Sections[20] = ("ALPHA", 8, "OTRO");
+                Ui.AnsweringFile(() => Ui.Click(form, "buttonProgLoadTemplate"), template);
+                var boxes = Ui.Answering(() => Ui.Click(form, "buttonProgDownload"), DialogResult.OK, DialogResult.OK);
+                Assert.Equal(new[] { "Download", "OK" }, boxes);
+                Assert.Equal(("0A,1B", "CASA"), (device.Sections[1].value, device.Sections[20].value));
+
+                // Reading the known sections again brings a change made in the device.
+                device.Sections[7] = ("BCD_DIGIT", 2, "5678");
+                Ui.Answering(() => Ui.Click(form, "buttonProgUploadKnown"));
+                Ui.Click(form, "buttonProgLoad");
+                Ui.SetText(form, "textBoxProgSecNum", "007");
+                Assert.Equal("5678", Ui.Text(form, "textBoxProgSecVal"));
+            }
+            finally { form.Close(); relay.Stop(); }
+        });
     }
 }

@@ -84,6 +84,51 @@ static class Ui
         return seen;
     }
 
+    /// <summary>
+    /// Fills a file dialog with a path and accepts it, as a user typing the name would.
+    /// </summary>
+    public static void ChooseFile(Form dialog, string path)
+    {
+        var all = new List<Control>();
+        var pending = new Stack<Control>(dialog.Controls.Cast<Control>());
+        while (pending.Count > 0)
+        {
+            Control c = pending.Pop();
+            all.Add(c);
+            foreach (Control child in c.Controls) pending.Push(child);
+        }
+        all.OfType<ComboBox>().First(c => c.DropDownStyle == ComboBoxStyle.DropDown).Text = path;
+        all.OfType<Button>().First(b => b.DialogResult == DialogResult.OK || b.Text == "Open" || b.Text == "Save").PerformClick();
+    }
+
+    /// <summary>
+    /// Like Answering, but a file dialog is given the path.
+    /// </summary>
+    public static List<string> AnsweringFile(Action action, string path, params DialogResult[] answers)
+    {
+        var seen = new List<string>();
+        var pending = new Queue<DialogResult>(answers);
+        var handled = new HashSet<Form>();
+        var timer = new System.Windows.Forms.Timer { Interval = 150 };
+        timer.Tick += (s, e) =>
+        {
+            foreach (Form f in Application.OpenForms.Cast<Form>().ToList())
+            {
+                if (!f.Modal || !f.Visible || handled.Contains(f)) continue;
+                handled.Add(f);
+                seen.Add(f.Text);
+                bool isFile = f.Controls.Cast<Control>().Any(c => c.GetType().Name.Contains("FileDialog") || c.GetType().Name.Contains("MWF"));
+                var answer = pending.Count > 0 && !isFile ? pending.Dequeue() : DialogResult.Yes;
+                f.BeginInvoke((Action)(() => { if (isFile) ChooseFile(f, path); else f.DialogResult = answer; }));
+                return;
+            }
+        };
+        timer.Start();
+        try { action(); }
+        finally { timer.Stop(); }
+        return seen;
+    }
+
     public static T Get<T>(object form, string field) =>
         (T)form.GetType().GetField(field, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(form);
 
