@@ -15,7 +15,7 @@ public class DispositivoCR800
 
     public string FwVersion = "2.4.1";
     public string UserCode = "1234";
-    public string Arm = "";              // "", "ARM-AWAY", "ARM-STAY", "ARM-STAY-NIGHT"
+    public string Arm = "";              // "", "ARM-AWAY", "ARM-STAY", "ARM-NIGHT"
     public uint OpenZones = 1u << 1;     // zone 2 open
     public uint Bypass;
     public uint Memory = 1u << 4;        // zone 5 in memory
@@ -103,7 +103,7 @@ public class DispositivoCR800
                 if (arg == UserCode)
                 {
                     if (head == "DAR") Arm = "";
-                    else if ((OpenZones & ~Bypass) == 0) Arm = head == "ARMA" ? "ARM-AWAY" : head == "ARMS" ? "ARM-STAY" : "ARM-STAY-NIGHT";
+                    else if ((OpenZones & ~Bypass) == 0) Arm = head == "ARMA" ? "ARM-AWAY" : head == "ARMS" ? "ARM-STAY" : "ARM-NIGHT";
                 }
                 return head + ":" + State;
             case "RTC":

@@ -92,6 +92,13 @@ public class DispositivosTests
                 Assert.Equal("Ausente", Ui.Text(form, "buttonArmStatus"));
                 Ui.Click(form, "buttonArmDarm");
                 Assert.Equal("", device.Arm);
+                Ui.Click(form, "buttonPres");
+                Assert.Equal("Presente", Ui.Text(form, "buttonArmStatus"));
+                Ui.Click(form, "buttonArmDarm");
+                Ui.Click(form, "buttonNight");
+                Assert.Equal("Noche", Ui.Text(form, "buttonArmStatus"));
+                Ui.Click(form, "buttonArmDarm");
+                Assert.Equal("Lista", Ui.Text(form, "buttonArmStatus"));
 
                 Ui.Click(form, "ledPgm3");
                 Assert.Equal(4u, device.Pgms);
