@@ -57,32 +57,10 @@ static class Ui
     }
 
     /// <summary>
-    /// While action runs, each message box shown is answered with the next of answers (Yes/OK
-    /// when none is left). Returns the texts of the boxes.
+    /// While action runs, each message box shown is answered with the next of answers (Yes when
+    /// none is left). Returns the titles of the boxes.
     /// </summary>
-    public static List<string> Answering(Action action, params DialogResult[] answers)
-    {
-        var seen = new List<string>();
-        var pending = new Queue<DialogResult>(answers);
-        var handled = new HashSet<Form>();
-        var timer = new System.Windows.Forms.Timer { Interval = 150 };
-        timer.Tick += (s, e) =>
-        {
-            foreach (Form f in Application.OpenForms.Cast<Form>().ToList())
-            {
-                if (!f.Modal || !f.Visible || handled.Contains(f)) continue;
-                handled.Add(f);
-                seen.Add(f.Text);
-                var answer = pending.Count > 0 ? pending.Dequeue() : DialogResult.Yes;
-                f.BeginInvoke((Action)(() => f.DialogResult = answer));
-                return;
-            }
-        };
-        timer.Start();
-        try { action(); }
-        finally { timer.Stop(); }
-        return seen;
-    }
+    public static List<string> Answering(Action action, params DialogResult[] answers) => AnsweringFile(action, null, answers);
 
     /// <summary>
     /// Fills a file dialog with a path and accepts it, as a user typing the name would.
@@ -102,7 +80,7 @@ static class Ui
     }
 
     /// <summary>
-    /// Like Answering, but a file dialog is given the path.
+    /// Like Answering, and a file dialog is given the path.
     /// </summary>
     public static List<string> AnsweringFile(Action action, string path, params DialogResult[] answers)
     {

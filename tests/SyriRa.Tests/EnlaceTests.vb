@@ -27,6 +27,11 @@ Public Class EnlaceTests
 
     ' Selects a subscriber, picks the IP link on the test port and connects, as a user would.
     Private Shared Sub Conectar()
+        ' Replies and timeouts of an earlier link still queued for the window are handled first.
+        For i As Integer = 1 To 30
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Next
         With Programa.Principal
             abonadoSeleccionado = New abonado With {.id_abonado = 9999, .id_panel = 1, .id_configuracion = 1}
             .ComboEnlace.SelectedItem = " IP"
