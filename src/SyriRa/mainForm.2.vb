@@ -157,11 +157,23 @@ Partial Public Class mainForm
         ComboComm.SelectedItem = numeroCOMM
     End Sub
 
+    Private Sub BotonConectar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BotonConectar.Click
+        alternaEnlace(CType(configModule.tipoEnlace, modem.tiposEnlace))
+    End Sub
+
     ''' <summary>
-    ''' Connects to the selected subscriber's panel over the chosen link, or closes the link that is
+    ''' The keypad-interface link: the interface answers the "AT@L" probe and its lines are passed
+    ''' on raw.
+    ''' </summary>
+    Private Sub BotonTeclado_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BotonTeclado.Click
+        alternaEnlace(modem.tiposEnlace.INTERFAZ_TECLADO)
+    End Sub
+
+    ''' <summary>
+    ''' Connects to the selected subscriber's panel over the given link, or closes the link that is
     ''' up (the state change then calls desconectar).
     ''' </summary>
-    Private Sub BotonConectar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BotonConectar.Click
+    Private Sub alternaEnlace(ByVal tipo As modem.tiposEnlace)
         If modemIns.estadoModem <> modem.estadosModem.DESCONECTADO Then
             cierraModem()
             Return
@@ -170,24 +182,7 @@ Partial Public Class mainForm
             MsgBox("Debe seleccionar un abonado.", MsgBoxStyle.Information, "Atención")
             Return
         End If
-        modemIns.tipoEnlace = CType(configModule.tipoEnlace, modem.tiposEnlace)
-        conectar()
-    End Sub
-
-    ''' <summary>
-    ''' The keypad-interface link: the interface answers the "AT@L" probe and its lines are passed
-    ''' on raw.
-    ''' </summary>
-    Private Sub BotonTeclado_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BotonTeclado.Click
-        If modemIns.estadoModem <> modem.estadosModem.DESCONECTADO Then
-            cierraModem()
-            Return
-        End If
-        modemIns.tipoEnlace = modem.tiposEnlace.INTERFAZ_TECLADO
-        conectar()
-    End Sub
-
-    Private Sub conectar()
+        modemIns.tipoEnlace = tipo
         modemIns.codigoAcceso = leeCodigoProgramador()
         mandarComandos.Clear()
         BotonConectar.Text = "Desconectar"
