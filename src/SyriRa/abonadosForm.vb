@@ -127,6 +127,7 @@ Public Class abonadosForm
 
         If abonadoSeleccionado Is Nothing Then
             TextIdAbonado.Text = ""
+            TextCodigo.Text = ""
             ComboPanel.SelectedIndex = -1
             ComboConfiguracion.SelectedIndex = -1
             TextApellido.Text = ""

@@ -129,7 +129,6 @@ Partial Class impresionAbonadoForm
         '
         Me.Aceptar.AutoSize = True
         Me.Aceptar.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-        Me.Aceptar.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Aceptar.Dock = System.Windows.Forms.DockStyle.Top
         Me.Aceptar.Location = New System.Drawing.Point(291, 97)
         Me.Aceptar.Name = "Aceptar"

@@ -21,6 +21,8 @@ Public Class impresionAbonadoForm
             End If
 
             imprimirTexto(str1.ToArray, "Abonado")
+            ' Set here, not on the button: Mono closes a dialog as soon as the button sets it.
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
     End Sub
 End Class

@@ -128,9 +128,11 @@ Partial Public Class mainForm
             End With
         End If
 
-        preparaSecciones(DataSecciones, eliminarColumnasSecciones, bSourceSecciones, panelSeleccionado, True)
-        acomodaColumnas(DataSecciones, eliminarColumnasSecciones)
-        actualizaListaEventos()
+        ' A grid built while its tab is hidden generates its columns again when shown (Mono): both
+        ' tabs are marked "RD", and the one that is up is built at once.
+        TabPageSecciones.Tag = "RD"
+        TabPageEventos.Tag = "RD"
+        TabPanel_SelectedIndexChanged(TabPanel, EventArgs.Empty)
     End Sub
 #End Region
 
@@ -383,7 +385,8 @@ Partial Public Class mainForm
     End Sub
 
     ''' <summary>
-    ''' On connect the sections and events tabs are marked "RD": their grid is rebuilt when shown.
+    ''' On connect and on a new selection the sections and events tabs are marked "RD": their grid
+    ''' is rebuilt when shown.
     ''' </summary>
     Private Sub TabPanel_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TabPanel.SelectedIndexChanged
         If CStr(TabPanel.SelectedTab.Tag) <> "RD" Then Return

@@ -42,18 +42,46 @@ Public Class AbonadosTests
 
     <Fact>
     Public Sub Abonado_SeGuardaSeBuscaYQuedaSeleccionadoConSusValores_YSeImprimenSusDatos()
+        Dim abiertaTrasAviso As Boolean
         Programa.EnUI(Sub()
-                          Programa.Respondiendo(Sub(f)
+                          Dim titulos = Programa.Respondiendo(Sub(f)
                                                     If TypeOf f Is abonadosForm Then
                                                         NuevoAbonado(f, "gómez", "ana maría", True)
+                                                        ' Alta starts with an empty code, which the panel and configuration then fill.
+                                                        Dim a = CType(f, abonadosForm)
+                                                        a.Alta.PerformClick()
+                                                        Assert.Equal("", a.TextCodigo.Text)
+                                                        a.ComboPanel.SelectedIndex = 0 : a.ComboConfiguracion.SelectedIndex = 0
+                                                        Assert.Equal(leeCodigoAcceso(configuraciones(0).id, paneles(0).id), a.TextCodigo.Text)
+                                                        a.Cancelar.PerformClick()
+                                                        a.Imprimir.PerformClick()
                                                         f.Close()
+                                                    ElseIf TypeOf f Is impresionAbonadoForm Then
+                                                        ' With nothing ticked it warns and stays open; a tick then prints and closes it.
+                                                        Dim i = CType(f, impresionAbonadoForm)
+                                                        i.CheckDatos.Checked = False
+                                                        i.Aceptar.PerformClick()
+                                                        Dim luego As New Timer With {.Interval = 100}
+                                                        AddHandler luego.Tick, Sub()
+                                                                                   luego.Stop()
+                                                                                   abiertaTrasAviso = i.Visible
+                                                                                   i.CheckDatos.Checked = True
+                                                                                   i.Aceptar.PerformClick()
+                                                                               End Sub
+                                                        luego.Start()
+                                                    Else
+                                                        Programa.Aceptar(f)
                                                     End If
                                                 End Sub, Sub() Programa.Principal.MenuAbonados.PerformClick())
+                          Assert.Equal({" Abonados", " Impresión", "Error", "Print"}, titulos.ToArray())
+                          Assert.True(abiertaTrasAviso)
                           Dim ab = abonados.Single(Function(a) a.apellido = "gómez")
                           ' Values of its own, stored before it is selected.
                           saveAbonadoValores(New configuracionValor With {.id_seccion = 4, .id_item = 1, .valor = "99", .id_estado = 0}, ab.id_abonado)
                           abonadoSeleccionado = Nothing
 
+                          ' Selected while another tab is up.
+                          Programa.Principal.TabPanel.SelectedTab = Programa.Principal.TabPageMonitor
                           Programa.Respondiendo(Sub(f)
                                                     Dim b = TryCast(f, buscarForm)
                                                     b.TextFiltro.Text = "gÓm"
@@ -70,7 +98,15 @@ Public Class AbonadosTests
                               Assert.Equal("Configuración de fábrica", .TextConfig.Text)
                               Assert.Equal("4441234", .TextTelefono.Text)
                               Assert.Same(paneles(0), panelSeleccionado)
+                              ' Each grid shows its prepared columns once its tab is shown, and a tick stays.
+                              .TabPanel.SelectedTab = .TabPageSecciones
                               Assert.Equal(7, .DataSecciones.Rows.Count)
+                              Assert.Equal({"Sección", "Descripción", "Leer", "Escribir"}, .DataSecciones.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText))
+                              .DataSecciones.Rows(0).Cells("Leer").Value = True
+                              .TabPanel.SelectedTab = .TabPageEventos
+                              Assert.Equal({"Evento", "Fecha", "ID", "Origen", "Parámetro"}, .DataEventos.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText).OrderBy(Function(t) t))
+                              .TabPanel.SelectedTab = .TabPageSecciones
+                              Assert.True(CBool(.DataSecciones.Rows(0).Cells("Leer").Value))
                           End With
                           Assert.Equal("99", ab.secciones.configuracionValores.Single().valor)
 

@@ -34,6 +34,7 @@ Public Class EnlaceTests
         Next
         With Programa.Principal
             abonadoSeleccionado = New abonado With {.id_abonado = 9999, .id_panel = 1, .id_configuracion = 1}
+            .TabPanel.SelectedTab = .TabPageMonitor
             .ComboEnlace.SelectedItem = " IP"
             .NumericUDP.Value = PUERTO
             .BotonConectar.PerformClick()

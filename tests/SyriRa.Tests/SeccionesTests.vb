@@ -38,6 +38,7 @@ Public Class SeccionesTests
                               .NumericUDP.Value = PUERTO
                               .BotonConectar.PerformClick()
                               Esperar(Function() .StatusComunicacion.Text = "UDP: conectado" AndAlso .LabelComandos.Text.StartsWith("Leyendo status"))
+                              .TabPanel.SelectedTab = .TabPageSecciones
                           End With
                       End Sub)
         Return panel
