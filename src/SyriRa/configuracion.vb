@@ -164,7 +164,8 @@ Public Class configuracion
                 Case 2
 
                     ' Item k + 1 takes byte k, stored as its decimal text. For example, byte 1F
-                    ' gives "31".
+                    ' gives "31". A section with caracteres keeps the two hex digits that
+                    ' seccionForm edits: "1F".
                     For k As Integer = 0 To sec.longitud - 1
                         Dim confVal As configuracionValor
                         If usarConfiguracionAbonado = False Then
@@ -175,7 +176,7 @@ Public Class configuracion
 
                         If Not confVal Is Nothing Then
                             If k < lista.Count Then
-                                confVal.valor = lista.Item(k)
+                                If sec.caracteres > 0 Then confVal.valor = Right("00" & Hex(lista.Item(k)), 2) Else confVal.valor = lista.Item(k)
                             End If
                         End If
                     Next
@@ -267,10 +268,10 @@ Public Class configuracion
                         End If
 
                         ' Each item becomes two hex digits of its decimal text, so "31" gives
-                        ' "1F". Items not found are skipped, which can make the result shorter
-                        ' than two digits per item. Right keeps only the low two digits, so "256"
-                        ' gives "00".
-                        If Not confVal Is Nothing Then dataSeccionToString &= Right("00" & Hex(Val(confVal.valor)), 2)
+                        ' "1F" (of its hex text when the section has caracteres). Items not found
+                        ' are skipped, which can make the result shorter than two digits per item.
+                        ' Right keeps only the low two digits, so "256" gives "00".
+                        If Not confVal Is Nothing Then dataSeccionToString &= Right("00" & Hex(Val(If(sec.caracteres > 0, "&H", "") & confVal.valor)), 2)
                     Next
 
                 Case 3

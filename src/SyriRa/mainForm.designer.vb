@@ -948,7 +948,6 @@ Partial Class mainForm
         '
         'NumericUDP
         '
-        Me.NumericUDP.AutoSize = True
         Me.NumericUDP.Dock = System.Windows.Forms.DockStyle.Top
         Me.NumericUDP.Location = New System.Drawing.Point(6, 20)
         Me.NumericUDP.Maximum = New Decimal(New Integer() {8999, 0, 0, 0})

@@ -56,9 +56,10 @@ Module modComunicaciones
     End Sub
 
     Private Sub modem_respuestaModem(ByVal datos As String) Handles modemIns.respuestaModem
-        ' While the form is disabled a reply is dropped entirely: no queue step, no resend, no
+        ' While the form is disabled, or once the link is closed (a reply still on its way when
+        ' Desconectar was pressed), a reply is dropped entirely: no queue step, no resend, no
         ' timer restart.
-        If mainForm.Enabled = False Then
+        If mainForm.Enabled = False OrElse modemIns.estadoModem = modem.estadosModem.DESCONECTADO Then
             Exit Sub
         End If
 

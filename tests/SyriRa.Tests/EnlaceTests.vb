@@ -171,6 +171,16 @@ Public Class EnlaceTests
                                       enviar(Trama(&HC, &H5, &H80, 0, 0, 0, 0, 0, &H28))
                                       Esperar(Function() Led(.Falla3) = Color.Red)
                                       Assert.Equal({Color.Red, Color.Gray, Color.Red, Color.Red, Color.Red}, {Led(.Falla1), Led(.Falla2), Led(.Falla3), Led(.Falla16), Led(.Panel_Fallas)})
+
+                                      ' A reply that arrives just before Desconectar is not handled: nothing more is sent.
+                                      Assert.Equal(":AIAAADACPD" & vbCr, recibir())
+                                      enviar(Trama(&H2, 0, 0, 0, 0, 0, 0, 0, 8))
+                                      Threading.Thread.Sleep(300)
+                                      Desconectar()
+                                      For i = 1 To 50 : Application.DoEvents() : Threading.Thread.Sleep(20) : Next
+                                      Assert.Equal(0, par.Available)
+                                      Assert.Equal({"", "Conectar"}, {.LabelComandos.Text, .BotonConectar.Text})
+                                      Assert.Equal(Color.Gray, Led(.Panel_Listo))
                                   End With
                               End Sub)
             Finally

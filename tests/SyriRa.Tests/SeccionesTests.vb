@@ -179,7 +179,9 @@ Public Class SeccionesTests
                           Try
                               configuracion.findConfiguracionById(configuraciones, 1).copyTo(abonadoSeleccionado.secciones)
                               Dim pan = paneles(0)
-                              For Each caso In {({1, "A5"}), ({2, "0203"}), ({3, "BEEF"}), ({4, "FF07"}), ({5, "0000ABCD"})}
+                              ' Type 2 with caracteres (section 6) keeps hex text: the factory 0A goes out as 0A.
+                              Assert.Equal("0A", abonadoSeleccionado.secciones.dataSeccionToString(seccion.findSeccionById(pan.secciones, 6), True))
+                              For Each caso In {({1, "A5"}), ({2, "0203"}), ({3, "BEEF"}), ({4, "FF07"}), ({5, "0000ABCD"}), ({6, "0B"})}
                                   Dim sec = seccion.findSeccionById(pan.secciones, caso(0))
                                   abonadoSeleccionado.secciones.cargaDataSeccion(caso(1), sec, True)
                                   Assert.Equal(caso(1), abonadoSeleccionado.secciones.dataSeccionToString(sec, True))
@@ -187,6 +189,7 @@ Public Class SeccionesTests
                               Assert.Equal({"1", "0", "1", "0", "0", "1", "0", "1"}, Enumerable.Range(1, 8).Select(Function(i) Valor(1, i)).ToArray())
                               Assert.Equal({"2", "3"}, {Valor(2, 1), Valor(2, 2)})
                               Assert.Equal({"255", "7"}, {Valor(4, 1), Valor(4, 2)})
+                              Assert.Equal("0B", Valor(6, 1))
                           Finally
                               abonadoSeleccionado = Nothing
                           End Try
