@@ -764,9 +764,6 @@ namespace SyriRa
             e.telNum1 = "";
             e.telNum2 = "";
             e.telNumSIm = "";
-
-            // This refills the controls from the current equip field, not from e.
-            setCtrlsFromEquip(equip);
         }
         private void copyEquip(EquipoCR800 de, EquipoCR800 se)
         {

@@ -319,7 +319,7 @@ namespace SyriRa
         /// <summary>
         /// Builds the bypass command from the bypass mask as two-digit, 1-based zone numbers
         /// separated by commas. For example, a mask of 0b101 gives "BYP:01,03", and an empty mask
-        /// gives just "BYP:". The loop runs i from 1 to 31, so only mask bits 0 to 30 are sent.
+        /// gives just "BYP:". The loop runs i from 1 to 32, so mask bits 0 to 31 are sent.
         /// </summary>
         string makeCmedByp()
         {
@@ -329,7 +329,7 @@ namespace SyriRa
             bool started = false;
 
             // m is the mask bit for zone i, so bit 0 is zone 1.
-            for (i = 1; i < 32; i++,m<<=1)
+            for (i = 1; i <= 32; i++,m<<=1)
             {
                 if((bypass & m) != 0)
                 {

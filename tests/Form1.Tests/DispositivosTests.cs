@@ -86,6 +86,11 @@ public class DispositivosTests
                 Ui.Click(form, "buttonZSend");
                 Assert.Equal(2u, device.Bypass);
                 Assert.Equal("Lista", Ui.Text(form, "buttonArmStatus"));
+                // The last zone, 32, is sent and shown too.
+                Ui.Click(form, "ledZ32");
+                Ui.Click(form, "buttonZSend");
+                Assert.Equal(0x80000002u, device.Bypass);
+                Assert.Equal(System.Drawing.Color.Orange, Ui.Get<Button>(form, "ledZ32").BackColor);
                 Ui.SetText(form, "textBoxUserKey", "1234");
                 Ui.Click(form, "buttonArmDarm");
                 Assert.Equal("ARM-AWAY", device.Arm);

@@ -79,12 +79,17 @@ public class EquiposTests
                 Ui.SetText(form, "textBoxEqUid", "UID-0003");
                 Ui.SetText(form, "textBoxEqAddr", "Belgrano 5");
                 Ui.SetText(form, "textBoxEqCriptoKey", "00ff");
+                // Nuevo keeps what was typed into the entry it leaves.
+                Ui.Click(form, "buttonEqAbm1");
+                Assert.Equal("", Ui.Text(form, "textBoxEqName"));
+                Ui.SetText(form, "textBoxEqName", "Galpón");
+                Ui.SetText(form, "textBoxEqUid", "UID-0004");
                 var boxes = Ui.Answering(() => Ui.Click(form, "buttonEqAbm2"), DialogResult.Yes);
                 Assert.Equal(new[] { "Guardar Cambios" }, boxes);
 
                 var saved = new ListaEquiposCR800();
                 Assert.True(saved.loadFromExcel(eqFile));
-                Assert.Equal(new[] { "Casa Norte", "Depósito Sur", "Oficina" }, saved.list.Select(x => x.name));
+                Assert.Equal(new[] { "Casa Norte", "Depósito Sur", "Oficina", "Galpón" }, saved.list.Select(x => x.name));
                 Assert.Equal((true, (ushort)0xFF, "Belgrano 5"), (saved.list[2].encripted, saved.list[2].criptoKey, saved.list[2].address));
             }
             finally { form.Close(); }
