@@ -136,6 +136,13 @@ Public Class Programa
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        EnUI(Sub() modemIns.kill())
+        EnUI(Sub()
+                 modemIns.kill()
+                 ' Under Mono the finalizer of a form left undisposed touches the display as the runner
+                 ' ends and kills it, so the program's forms are disposed here, on their own thread.
+                 For Each campo In GetType(Global.My.MyProject.MyForms).GetFields()
+                     TryCast(campo.GetValue(Global.My.MyProject.Forms), Form)?.Dispose()
+                 Next
+             End Sub)
     End Sub
 End Class
