@@ -22,18 +22,7 @@ Public Class gruposSeccionesForm
     End Sub
 
     Private Sub DataGruposSecciones_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DataGruposSecciones.CellBeginEdit
-        If DataGruposSecciones.Columns(e.ColumnIndex).HeaderText.ToUpper = "LEER" Then
-            ' Clearing the other column before toggling keeps a row from being marked for both
-            ' reading and writing.
-            DataGruposSecciones.Rows(e.RowIndex).Cells("Escribir").Value = False
-            DataGruposSecciones.Rows(e.RowIndex).Cells("Leer").Value = Not (DataGruposSecciones.Rows(e.RowIndex).Cells("Leer").Value)
-        ElseIf DataGruposSecciones.Columns(e.ColumnIndex).HeaderText.ToUpper = "ESCRIBIR" Then
-            DataGruposSecciones.Rows(e.RowIndex).Cells("Leer").Value = False
-            DataGruposSecciones.Rows(e.RowIndex).Cells("Escribir").Value = Not (DataGruposSecciones.Rows(e.RowIndex).Cells("Escribir").Value)
-        End If
-        ' Cancelling the edit keeps the grid out of edit mode, so the check cells change only
-        ' through the two assignments above.
-        e.Cancel = True
+        marcaLeerEscribir(DataGruposSecciones, e)
     End Sub
 
     Private Sub Aceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Aceptar.Click

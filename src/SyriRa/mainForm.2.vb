@@ -346,14 +346,7 @@ Partial Public Class mainForm
     End Sub
 
     Private Sub DataSecciones_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles DataSecciones.CellBeginEdit
-        If DataSecciones.Columns(e.ColumnIndex).HeaderText.ToUpper = "LEER" Then
-            DataSecciones.Rows(e.RowIndex).Cells("Escribir").Value = False
-            DataSecciones.Rows(e.RowIndex).Cells("Leer").Value = Not (DataSecciones.Rows(e.RowIndex).Cells("Leer").Value)
-        ElseIf DataSecciones.Columns(e.ColumnIndex).HeaderText.ToUpper = "ESCRIBIR" Then
-            DataSecciones.Rows(e.RowIndex).Cells("Leer").Value = False
-            DataSecciones.Rows(e.RowIndex).Cells("Escribir").Value = Not (DataSecciones.Rows(e.RowIndex).Cells("Escribir").Value)
-        End If
-        e.Cancel = True
+        marcaLeerEscribir(DataSecciones, e)
     End Sub
 
     ''' <summary>

@@ -254,6 +254,24 @@ Module mainModule
         End If
     End Sub
 
+    ''' <summary>
+    ''' Toggles the Leer or Escribir cell of a sections grid that is about to be edited.
+    ''' </summary>
+    Public Sub marcaLeerEscribir(ByVal grilla As DataGridView, ByVal e As DataGridViewCellCancelEventArgs)
+        If grilla.Columns(e.ColumnIndex).HeaderText.ToUpper = "LEER" Then
+            ' Clearing the other column before toggling keeps a row from being marked for both
+            ' reading and writing.
+            grilla.Rows(e.RowIndex).Cells("Escribir").Value = False
+            grilla.Rows(e.RowIndex).Cells("Leer").Value = Not (grilla.Rows(e.RowIndex).Cells("Leer").Value)
+        ElseIf grilla.Columns(e.ColumnIndex).HeaderText.ToUpper = "ESCRIBIR" Then
+            grilla.Rows(e.RowIndex).Cells("Leer").Value = False
+            grilla.Rows(e.RowIndex).Cells("Escribir").Value = Not (grilla.Rows(e.RowIndex).Cells("Escribir").Value)
+        End If
+        ' Cancelling the edit keeps the grid out of edit mode, so the check cells change only
+        ' through the two assignments above.
+        e.Cancel = True
+    End Sub
+
 
 #End Region
 
