@@ -270,6 +270,16 @@ Module mainModule
         ' Cancelling the edit keeps the grid out of edit mode, so the check cells change only
         ' through the two assignments above.
         e.Cancel = True
+        ' Mono still toggles the check cell's own editing copy after the cancelled edit and draws
+        ' the box from that copy while it is marked as changed, so once the click is over the mark
+        ' is cleared and the box shows the cell's Value again.
+        Dim celda As IDataGridViewEditingCell = TryCast(grilla.Rows(e.RowIndex).Cells(e.ColumnIndex), IDataGridViewEditingCell)
+        If celda IsNot Nothing Then
+            grilla.BeginInvoke(New MethodInvoker(Sub()
+                                                     celda.EditingCellValueChanged = False
+                                                     grilla.InvalidateCell(CType(celda, DataGridViewCell))
+                                                 End Sub))
+        End If
     End Sub
 
 

@@ -74,7 +74,14 @@ Public Class SeccionesTests
 
                                   ' Read back into the subscriber's values, which are stored.
                                   configuracionValor.findValorBySeccionItem(abonadoSeleccionado.secciones.configuracionValores, 4, 2).valor = "0"
-                                  Programa.Evento(Programa.Principal, "DataSecciones_CellBeginEdit", New DataGridViewCellCancelEventArgs(.DataSecciones.Columns("Leer").Index, Fila(4).Index))
+                                  ' A click on the Leer box as Mono raises it: the grid's content click begins the
+                                  ' edit, then toggles the cell's editing copy; the box must show the Value.
+                                  Dim leer = Fila(4).Cells("Leer")
+                                  .DataSecciones.CurrentCell = leer
+                                  GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(.DataSecciones, {New DataGridViewCellEventArgs(leer.ColumnIndex, leer.RowIndex)})
+                                  Application.DoEvents()
+                                  Assert.True(CBool(leer.Value))
+                                  Assert.False(CType(leer, IDataGridViewEditingCell).EditingCellValueChanged)
                                   .LeerSeleccionado.PerformClick()
                                   Esperar(Function() Valor(4, 2) = "77" AndAlso Not CBool(Fila(4).Cells("Leer").Value))
 
