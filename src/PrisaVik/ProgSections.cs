@@ -73,7 +73,7 @@ namespace PrisaVik
                     string smallVal = value.Substring(4 * i, 3);
                     if ((size > 1) && (i < size - 1))
                         if (value[4 * i + 3] != ',') return false;
-                    ushort tmp = Convert.ToUInt16(smallVal, 10);
+                    byte tmp = Convert.ToByte(smallVal, 10);
                 }
                 catch
                 {
@@ -160,7 +160,7 @@ namespace PrisaVik
                     string smallVal = value.Substring(6 * i, 5);
                     if ((size > 1) && (i < size - 1))
                         if (value[6 * i + 5] != ',') return false;
-                    uint tmp = Convert.ToUInt32(smallVal, 10);
+                    ushort tmp = Convert.ToUInt16(smallVal, 10);
                 }
                 catch
                 {

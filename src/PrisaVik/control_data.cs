@@ -1,3 +1,4 @@
+using System;
 using System.Linq;
 using System.Reflection;
 using Excel = Microsoft.Office.Interop.Excel;
@@ -66,7 +67,7 @@ namespace PrisaVik
             if (first > last) return 0;
             if (first < 50) return 0;
             if (last > 999) last = 999;
-            if (first >= 150) return last - first + 1;
+            if (first > 97) return last < 150 ? 0 : last - Math.Max(first, 150) + 1;
             if (last >= 150) return last - first - 51;
             return last - first + 1;
         }
@@ -140,6 +141,8 @@ namespace PrisaVik
 
             if (!setData(range, controls))
             {
+                xlWorkbook.Close(false, Missing, Missing);
+                xlApp.Quit();
                 return false;
             }
             try
@@ -151,7 +154,12 @@ namespace PrisaVik
             }
             catch
             {
+                xlWorkbook.Close(false, Missing, Missing);
                 return false;
+            }
+            finally
+            {
+                xlApp.Quit();
             }
         }
 
@@ -239,16 +247,24 @@ namespace PrisaVik
                     oWB.Close(Missing.Value, Missing.Value, Missing.Value);
                     return false;
                 }
-                if (!getData(oRng,controls))
+                // The rows are read into a copy, so a bad row leaves the table as it was.
+                remoteControl[] read = controls.Select(c => new remoteControl { number = c.number, code = c.code }).ToArray();
+                if (!getData(oRng,read))
                 {
                     oWB.Close(Missing.Value, Missing.Value, Missing.Value);
                     return false;
                 }
                 oWB.Close(Missing.Value, Missing.Value, Missing.Value);
+                controls = read;
                 return true;
             }
             catch {
                 return false;
+            }
+            finally
+            {
+                // Quitting also closes a workbook left open by an exception.
+                oXL.Quit();
             }
         }
     }

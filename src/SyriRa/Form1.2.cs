@@ -936,6 +936,8 @@ namespace SyriRa
         /// <summary>
         /// These searches move eqIndex as their cursor and restore it when nothing matches, so the
         /// shown panel only changes on a hit.
+        /// On a hit the edits of the shown panel are first saved into the list, as next and
+        /// previous do.
         /// </summary>
         private void findFirst()
         {
@@ -946,6 +948,7 @@ namespace SyriRa
             {
                 if (findMatch())
                 {
+                    setEqToList(eqList.list, i);
                     getEqFromList(eqList.list, eqIndex);
                     checkBoxEqCon.Checked = false;
                     updLedsConn();
@@ -967,6 +970,7 @@ namespace SyriRa
                 eqIndex++;
                 if (findMatch())
                 {
+                    setEqToList(eqList.list, i);
                     getEqFromList(eqList.list, eqIndex);
                     checkBoxEqCon.Checked = false;
                     updLedsConn();
@@ -989,6 +993,7 @@ namespace SyriRa
                 eqIndex--;
                 if (findMatch())
                 {
+                    setEqToList(eqList.list, i);
                     getEqFromList(eqList.list, eqIndex);
                     checkBoxEqCon.Checked = false;
                     updLedsConn();
@@ -1043,7 +1048,7 @@ namespace SyriRa
             {
                 string resp = server.receiveData();
                 // The firmware version is whatever follows the "VER:" prefix.
-                if (resp.Substring(0, 4) == "VER:")
+                if (resp.StartsWith("VER:"))
                 {
                     textBoxEqFwVer.Text = resp.Substring(4);
                     return true;

@@ -21,11 +21,12 @@ namespace SyriRa
                 textBoxProgSecNum.Text = textBoxProgSecNum.Text.Substring(textBoxProgSecNum.Text.Length - 1);
             }
             textBoxProgSecNum.SelectionStart = textBoxProgSecNum.Text.Length;
-            // The section is looked up only once all three digits are present. An unknown number
-            // shows an error and resets the type label.
+            // The section is looked up only once all three digits are present. An unknown number,
+            // or text that is not a number, shows an error and resets the type label.
             if (textBoxProgSecNum.Text.Length == 3)
             {
-                int idx = sections.getIdx(Int32.Parse(textBoxProgSecNum.Text));
+                int num;
+                int idx = Int32.TryParse(textBoxProgSecNum.Text, out num) ? sections.getIdx(num) : -1;
                 if (idx < 0)
                 {
                     labelProgSecType.Text = "Valor";
@@ -422,6 +423,7 @@ namespace SyriRa
                 }
                 catch (Exception err)
                 {
+                    if (fwu.fwuStream != null) fwu.fwuStream.Close();
                     MessageBox.Show("Error: Could not read FWU file. Original error: " + err.Message);
                     return;
                 }

@@ -16,6 +16,11 @@ namespace Microsoft.Office.Interop.Excel
     public class Application
     {
         public Workbooks Workbooks { get; } = new Workbooks();
+
+        // No process of its own is started, so there is nothing to end.
+        public void Quit()
+        {
+        }
     }
 
     public class Workbooks

@@ -80,7 +80,7 @@ public class DispositivoCR800
 
     string Control(int slot) => Controls.TryGetValue(slot, out string c) ? c : "FFFFFF";
 
-    public string Answer(string cmd)
+    public virtual string Answer(string cmd)
     {
         string[] p = cmd.Split(new[] { ':' }, 2);
         string head = p[0], arg = p.Length > 1 ? p[1] : null;

@@ -196,6 +196,7 @@ public class DispositivosTests
                 Assert.True(saved.loadFromExcel(Path.Combine(Environment.CurrentDirectory, "PRG_CR800-0001")));
                 Assert.Equal(7, saved.sections.Count);
 
+                Assert.Equal(new[] { "Error" }, Ui.Answering(() => Ui.SetText(form, "textBoxProgSecNum", "0x5")));
                 Ui.SetText(form, "textBoxProgSecNum", "005");
                 Assert.Equal("0AFF", Ui.Text(form, "textBoxProgSecVal"));
                 Ui.SetText(form, "textBoxProgSecVal", "1234");
@@ -215,6 +216,12 @@ public class DispositivosTests
         });
     }
 
+    class SinVersion : DispositivoCR800
+    {
+        public SinVersion() : base("CR800-0001", 0) { }
+        public override string Answer(string cmd) => cmd == "VER" ? "" : base.Answer(cmd);
+    }
+
     [Fact]
     public void Relay_UidDesconocidoNoConecta_YSinLugarNoDaId()
     {
@@ -223,6 +230,11 @@ public class DispositivosTests
             var form = Connect(out var relay, out _, out _);
             try
             {
+                // A device that answers the version query with an empty reply is not connected.
+                relay.devices[1] = new SinVersion();
+                Ui.Click(form, "buttonEqConnect");
+                Assert.False(Ui.Get<CheckBox>(form, "checkBoxEqCon").Checked);
+
                 Ui.Click(form, "buttonEqAbm1");
                 Ui.SetText(form, "textBoxEqUid", "NO-EXISTE");
                 Ui.Answering(() => Ui.Click(form, "buttonEqAbm2"), DialogResult.Yes);

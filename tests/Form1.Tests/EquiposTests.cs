@@ -105,6 +105,8 @@ public class EquiposTests
             try
             {
                 var seek = Ui.Get<ComboBox>(form, "comboBoxEqSeek");
+                // An edit of the shown device is kept when a search moves to another.
+                Ui.SetText(form, "textBoxEqLoc", "Azul");
                 foreach (var (field, text, expected) in new[] { (1, "Sur", "Depósito Sur"), (2, "Mitre", "Casa Norte"), (3, "0002", "Depósito Sur"), (0, "Norte", "Casa Norte") })
                 {
                     seek.SelectedIndex = field;
@@ -112,6 +114,7 @@ public class EquiposTests
                     Ui.Answering(() => Ui.Click(form, "buttonEqSeeek"));
                     Assert.Equal(expected, Ui.Text(form, "textBoxEqName"));
                 }
+                Assert.Equal("Azul", Ui.Text(form, "textBoxEqLoc"));
                 // The address is not searched by name.
                 seek.SelectedIndex = 1;
                 Ui.SetText(form, "textBoxEqSeek", "Rivadavia");
