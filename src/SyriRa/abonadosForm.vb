@@ -250,11 +250,11 @@ Public Class abonadosForm
             ' The code is valid only if turning it into a number and back gives the same four
             ' digits. For example, "1a" becomes "001A". Val("&H1A") is 26, and Hex("26") is "1A",
             ' padded to "001A", so it matches. "1G" becomes "001G", but Val stops at G and returns
-            ' 1, which pads to "0001", so it is rejected.
+            ' 1, which pads to "0001", so it is rejected. More than four digits are rejected too.
             Dim codigo As String = Microsoft.VisualBasic.Right("0000" + TextCodigo.Text.ToUpper.Trim, 4)
             Dim menor As String = "0000"
             Dim mayor As Double = Val("&H" + TextCodigo.Text)
-            If codigo <> Microsoft.VisualBasic.Right(menor + Hex(mayor.ToString.ToUpper.Trim), 4) Then
+            If codigo <> Microsoft.VisualBasic.Right(menor + Hex(mayor.ToString.ToUpper.Trim), 4) Or TextCodigo.Text.Trim.Length > 4 Then
                 MsgBox("El código de upload/download debe ser un número hexadecimal de 4 dígitos.", MsgBoxStyle.Information, "Atención")
                 Me.DialogResult = Windows.Forms.DialogResult.None
                 Exit Sub

@@ -66,6 +66,7 @@ Public Class configuracionesForm
         bSource.Clear()
 
         With ComboPanel
+            Dim panelAnterior As Object = .SelectedItem
             .Items.Clear()
             .DisplayMember = "toString"
             Dim tmpP As panel
@@ -75,9 +76,9 @@ Public Class configuracionesForm
                 .Items.Add(tmpP)
             Next
 
-            ' This requires at least one panel. With an empty paneles list, setting index 0
-            ' throws.
-            .SelectedIndex = 0
+            ' The panel shown before is kept; the first time the first one is taken. This requires
+            ' at least one panel. With an empty paneles list, setting index 0 throws.
+            If panelAnterior Is Nothing Then .SelectedIndex = 0 Else .SelectedItem = panelAnterior
 
         End With
 

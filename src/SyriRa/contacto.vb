@@ -35,7 +35,7 @@ Public Class contacto
     ''' Returns the first contact with that id, or Nothing when there is no match or the list is
     ''' Nothing.
     ''' </summary>
-    Public Shared Function findContactoById(ByRef lista As List(Of contacto), ByVal id As Integer) As contacto
+    Public Shared Function findContactoById(ByRef lista As List(Of contacto), ByVal id As Long) As contacto
         If lista Is Nothing Then Return Nothing
         For Each instance In lista
             If instance.id = id Then Return instance

@@ -235,6 +235,7 @@ Module databaseModule
             cmd.Connection = localConn
             cmd.ExecuteNonQuery()
         End If
+        Return True
     End Function
 
     Public Function deleteUser(ByRef us As usuario) As Boolean
@@ -243,6 +244,7 @@ Module databaseModule
         cmd.CommandText = "DELETE FROM usuarios WHERE id_usuario=" & us.id_usuario & ";"
         cmd.Connection = localConn
         cmd.ExecuteNonQuery()
+        Return True
     End Function
 
 #End Region

@@ -113,7 +113,7 @@ Module mainModule
         Next
         ' Stops before the Fill step when every column was removed, because index -1 would not
         ' exist.
-        If DataGV.Columns.Count = 0 Then Exit Sub
+        If DataGV.Columns.Count = 0 Then DataGV.ResumeLayout(True) : Exit Sub
 
         ' The default fill column is the last one left after removal and before agregarColumnas
         ' are added, so an added column is never the fill one. For example, 5 columns minus 3

@@ -398,7 +398,8 @@ Module modComunicaciones
                 mandarComandos.RemoveAt(0)
                 Exit Do
             Loop
-        Else
+        ElseIf comando.ToUpper <> ":FF" Then
+            ' An error reply has already resent the command above.
             modemIns.repiteUltimoComando()
         End If
 
@@ -1015,7 +1016,8 @@ togo:
         mainForm.LabelComandos.Text = "Escribiendo hora..."
         mainForm.LabelHora.Text = "Escribiendo hora..."
 
-        respuestaEsperada = ":0A"
+        ' The panel answers with :08, the time it has just set.
+        respuestaEsperada = ":08"
         modemIns.mandarComando(comando, TIMEOUT_CORTO)
 
     End Sub

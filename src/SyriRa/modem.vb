@@ -94,8 +94,8 @@ Public Class modem
         Do
             Application.DoEvents()
             If Me._estadoModem = estadosModem.DESCONECTADO Then Exit Sub
-            ' Any data, even the echo of "ATS7?", zeroes _timeoutTime, so this loop can end before
-            ' the value line has been parsed.
+            ' The echo of "ATS7?" restarts _timeoutTime, so this loop waits on for the value line
+            ' even when it comes in a later read.
             If Val(Me.registrosS(7)) > 0 Then Exit Do
         Loop While Me.bck._timeoutTime > 0
         ' One more DoEvents gives a queued reply a chance to fill registrosS(7) before the
@@ -411,6 +411,9 @@ Public Class modem
                                     If v.ToUpper.StartsWith("ATD") Then
                                     ElseIf v.ToUpper.StartsWith("ATS") Then
                                         estadoComando = "ATS"
+                                        ' The echo restarts the wait for the value line, which may
+                                        ' come in a later read; the "OK" that ends the read stops it.
+                                        Me.bck._timeoutTime = Me.bck.lastTimeout
                                         ' The register number is the single character after "ATS":
                                         ' "ATS7?" gives "7". Only registers 0 to 9 are captured
                                         ' this way.
@@ -448,6 +451,7 @@ Public Class modem
                                                 Case "OK"
                                                     estadoComando = ""
                                                     regA = ""
+                                                    Me.bck._timeoutTime = 0
                                                 Case Else
                                                     ' The value line that answers "ATS7?" is stored in
                                                     ' registrosS(7). The "OK" that follows ends the
@@ -629,7 +633,7 @@ Public Class modem
                 End With
             Else
                 If Me.serie.IsOpen Then Me.serie.Close()
-                Me.USBconectar(mainForm)
+                If Not Me.USBconectar(mainForm) Then Return False
             End If
             Return True
         End Function
@@ -705,10 +709,11 @@ Public Class modem
                 trimtoLen.RemoveRange(z, trimtoLen.Count - z)
             End If
             Me._datosUSB = Me._datosUSB & System.Text.Encoding.UTF8.GetString(trimtoLen.ToArray)
-            ' Text builds up until a CR arrives, and then the whole buffer is passed on. The next
-            ' write clears it.
+            ' Text builds up until a CR arrives, and then the lines up to the last CR are passed on
+            ' and the rest is kept for the next read. The next write clears it.
             If Me._datosUSB.Contains(Chr(13)) Then
-                Me.datos = Me._datosUSB
+                Me.datos = Me._datosUSB.Substring(0, Me._datosUSB.LastIndexOf(Chr(13)) + 1)
+                Me._datosUSB = Me._datosUSB.Substring(Me.datos.Length)
                 Me.udpData = True
             End If
             Me.usb.worker.timeoutTime(0)

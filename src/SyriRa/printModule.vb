@@ -302,12 +302,14 @@ Module printModule
                         Next
                     Case 4
                         ' Types 4 and 5 hold a single value under item 1.
+                        line = ""
                         Dim valor As configuracionValor = configuracionValor.findValorByPanelSeccionItem _
                                             (configuracion.configuracionValores, panel.id, seccion.id_seccion, 1)
                         If Not valor Is Nothing Then
                             line = Space(numChars) + seccion.seccionItems(0).descripcion + " = " + valor.valor
                         End If
                     Case 5
+                        line = ""
                         Dim valor As configuracionValor = configuracionValor.findValorByPanelSeccionItem _
                                             (configuracion.configuracionValores, panel.id, seccion.id_seccion, 1)
                         If Not valor Is Nothing Then

@@ -24,7 +24,7 @@ Public Class receptorIP
 
     ''' <summary>
     ''' The thread starts at once but reads nothing until connect(True, port) binds a socket. The
-    ''' socket created here is replaced by connect.
+    ''' socket created here is closed and replaced by connect.
     ''' </summary>
     Public Sub New(ByRef targetRx As MethodInvoker, ByVal form As Form)
         Me.form = form
@@ -54,7 +54,9 @@ Public Class receptorIP
             sock.Close()
         ElseIf connected = False And con = True Then
             ipep.Port = port
+            sock.Close()
             sock = New Socket(AddressFamily.InterNetwork, SocketType.Dgram, ProtocolType.Udp)
+            sock.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, 1)
             sock.Bind(ipep)
             connected = True
         End If
@@ -78,19 +80,23 @@ Public Class receptorIP
         While Not kill
             ' Polls every 100 ms instead of blocking, so setting kill ends the loop within about
             ' one interval.
-            If connected AndAlso sock.Available > 0 Then
-                len = sock.Available
-                Try
-                    ' rxData and rxString are overwritten by each datagram. Invoke waits for the
-                    ' form handler to return, so the next datagram is read only after that.
-                    rxIpLen = sock.ReceiveFrom(rxData, remote)
-                Catch ex As SocketException When ex.SocketErrorCode = SocketError.MessageSize
-                    Continue While
-                End Try
-                ' Decoded as ASCII, while tx encodes with Encoding.Default.
-                rxString = System.Text.Encoding.ASCII.GetString(rxData, 0, rxIpLen)
-                form.Invoke(invokeRxData)
-            End If
+            Try
+                If connected AndAlso sock.Available > 0 Then
+                    len = sock.Available
+                    Try
+                        ' rxData and rxString are overwritten by each datagram. Invoke waits for the
+                        ' form handler to return, so the next datagram is read only after that.
+                        rxIpLen = sock.ReceiveFrom(rxData, remote)
+                    Catch ex As SocketException When ex.SocketErrorCode = SocketError.MessageSize
+                        Continue While
+                    End Try
+                    ' Decoded with Encoding.Default, as tx encodes.
+                    rxString = System.Text.Encoding.Default.GetString(rxData, 0, rxIpLen)
+                    form.Invoke(invokeRxData)
+                End If
+            Catch ex As ObjectDisposedException
+                ' connect(False) closed the socket between the check and the read.
+            End Try
             Thread.Sleep(100)
         End While
     End Sub

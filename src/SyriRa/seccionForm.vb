@@ -90,7 +90,7 @@ Public Class seccionForm
                         ' Keys are limited to hex digits and editing keys, with at most longitud
                         ' characters.
                         el1 = New TextBox() With {.Dock = DockStyle.Top, .AutoSize = True, .MaxLength = seccionSeleccionada.longitud}
-                        If configuracionSeleccionada IsNot Nothing Then
+                        If usaConfiguracionAbonado OrElse configuracionSeleccionada IsNot Nothing Then
                             If Not usaConfiguracionAbonado Then
                                 l1 = configuracionValor.findValorByPanelSeccionItem(configuracionSeleccionada.configuracionValores, panelSeleccionado.id, seccionSeleccionada.id_seccion, j)
                             Else
@@ -115,7 +115,7 @@ Public Class seccionForm
                         ' Three digits are enough for 0-255; keypress_seccionTipo3 rejects
                         ' anything above 255.
                         el2 = New TextBox() With {.Dock = DockStyle.Top, .AutoSize = True, .MaxLength = 3}
-                        If configuracionSeleccionada IsNot Nothing Then
+                        If usaConfiguracionAbonado OrElse configuracionSeleccionada IsNot Nothing Then
                             If Not usaConfiguracionAbonado Then
                                 l2 = configuracionValor.findValorByPanelSeccionItem(configuracionSeleccionada.configuracionValores, panelSeleccionado.id, seccionSeleccionada.id_seccion, j)
                             Else
@@ -137,7 +137,7 @@ Public Class seccionForm
                     Case 1
                         el3 = New ComboBox() With {.Dock = DockStyle.Top, .AutoSize = True, .DropDownStyle = ComboBoxStyle.DropDownList, .Sorted = False}
 
-                        If configuracionSeleccionada IsNot Nothing Then
+                        If usaConfiguracionAbonado OrElse configuracionSeleccionada IsNot Nothing Then
                             If Not usaConfiguracionAbonado Then
                                 l3 = configuracionValor.findValorByPanelSeccionItem(configuracionSeleccionada.configuracionValores, panelSeleccionado.id, seccionSeleccionada.id_seccion, j)
                             Else
@@ -155,7 +155,7 @@ Public Class seccionForm
                         If seccionSeleccionada.caracteres > 0 Then
                             ' Two hex digits, one byte, 00-FF.
                             el4 = New TextBox() With {.Dock = DockStyle.Top, .AutoSize = True, .MaxLength = 2}
-                            If configuracionSeleccionada IsNot Nothing Then
+                            If usaConfiguracionAbonado OrElse configuracionSeleccionada IsNot Nothing Then
                                 If Not usaConfiguracionAbonado Then
                                     l4 = configuracionValor.findValorByPanelSeccionItem(configuracionSeleccionada.configuracionValores, panelSeleccionado.id, seccionSeleccionada.id_seccion, j)
                                 Else
@@ -176,7 +176,7 @@ Public Class seccionForm
                         Else
                             ' Unlike tipo 1, this list is sorted by the items' text.
                             el5 = New ComboBox() With {.Dock = DockStyle.Top, .AutoSize = True, .DropDownStyle = ComboBoxStyle.DropDownList, .Sorted = True}
-                            If configuracionSeleccionada IsNot Nothing Then
+                            If usaConfiguracionAbonado OrElse configuracionSeleccionada IsNot Nothing Then
                                 If Not usaConfiguracionAbonado Then
                                     l5 = configuracionValor.findValorByPanelSeccionItem(configuracionSeleccionada.configuracionValores, panelSeleccionado.id, seccionSeleccionada.id_seccion, j)
                                 Else
@@ -284,9 +284,9 @@ Public Class seccionForm
             s = tb.Text
             s = s.Remove(tb.SelectionStart, tb.SelectionLength)
             ' For example, "25" plus "6" gives 256, which is rejected, while "255" is accepted.
-            ' The text is never empty here because a digit was just added.
+            ' A key that gives no digit, such as Shift plus a digit, is rejected.
             s = Microsoft.VisualBasic.Left(s, tb.SelectionStart) + e.KeyChar + Microsoft.VisualBasic.Right(s, s.Length - tb.SelectionStart)
-            If CDbl(s) < 0 Or CDbl(s) > 255 Then
+            If Not Char.IsDigit(e.KeyChar) OrElse (CDbl(s) < 0 Or CDbl(s) > 255) Then
                 e.Handled = True
             End If
         End If
@@ -358,8 +358,8 @@ Public Class seccionForm
                 End If
 
                 ' Stores the id_valor of the chosen seccionValor, the same id preparaForm reads
-                ' back through Tag.
-                If l2 IsNot Nothing Then l2.valor = CType(CType(c, ComboBox).SelectedItem, seccionValor).id_valor
+                ' back through Tag. A drop-down with nothing selected keeps the stored value.
+                If l2 IsNot Nothing AndAlso CType(c, ComboBox).SelectedItem IsNot Nothing Then l2.valor = CType(CType(c, ComboBox).SelectedItem, seccionValor).id_valor
             End If
         Next
 

@@ -65,7 +65,7 @@ Public Class usersForm
                 usr = ComboUsuario.SelectedItem
                 TextPass.Text = usr.password
                 TextID.Text = usr.id_usuario
-                If usr.nivel - 1 <= ComboNivel.Items.Count Then
+                If usr.nivel - 1 < ComboNivel.Items.Count Then
                     ComboNivel.SelectedIndex = usr.nivel - 1
                 End If
             Else
@@ -115,6 +115,7 @@ Public Class usersForm
     End Sub
 
     Private Sub Baja_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Baja.Click
+        If ComboUsuario.SelectedItem Is Nothing Then Exit Sub
         If currentUser.id_usuario = CType(ComboUsuario.SelectedItem, usuario).id_usuario Then
             MsgBox("No se puede eliminar el usuario que esta logueado en el sistema actualmente!" + vbCrLf + _
                 "Si desea eliminar al usuario '" + currentUser.v + "', cierre el programa " + _
@@ -132,6 +133,7 @@ Public Class usersForm
     End Sub
 
     Private Sub Editar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Editar.Click
+        If ComboUsuario.SelectedItem Is Nothing Then Exit Sub
         usuarioEditado = ComboUsuario.SelectedItem
         If currentUser.id_usuario = CType(ComboUsuario.SelectedItem, usuario).id_usuario Then
             ComboNivel.Enabled = False

@@ -130,8 +130,8 @@ Public Class PanelSimulado
                 Return estado(&H2)
             Case &H8
                 desfase = New DateTime(2000 + args(4), args(3), args(2), args(1), args(0), 0) - DateTime.Now
-                Return hora()
-            Case &HA : Return hora()
+                Return hora(&H8)
+            Case &HA : Return hora(&HA)
             Case &HD
                 Dim registros As New List(Of Byte)
                 For i As Integer = 1 To args(0)
@@ -165,10 +165,11 @@ Public Class PanelSimulado
         Return trama_(respuesta, datos.ToArray())
     End Function
 
-    ' Minute, hour, day, month and two-digit year, as escribirHora sends them.
-    Private Function hora() As String
+    ' Minute, hour, day, month and two-digit year, as escribirHora sends them; :0A answers a read,
+    ' :08 a write.
+    Private Function hora(ByVal respuesta As Byte) As String
         Dim t As DateTime = DateTime.Now + desfase
-        Return trama_(&HA, {CByte(t.Minute), CByte(t.Hour), CByte(t.Day), CByte(t.Month), CByte(t.Year Mod 100)})
+        Return trama_(respuesta, {CByte(t.Minute), CByte(t.Hour), CByte(t.Day), CByte(t.Month), CByte(t.Year Mod 100)})
     End Function
 
     ' Each hex digit travels as a letter, "A" for 0 to "P" for F; the checksum makes the bytes add

@@ -5,10 +5,10 @@
 Public Class AbonadosTests
 
     ' Fills abonadosForm as a user would for a new subscriber.
-    Private Shared Sub NuevoAbonado(ByVal f As abonadosForm, ByVal apellido As String, ByVal nombre As String, ByVal conProvincia As Boolean)
+    Private Shared Sub NuevoAbonado(ByVal f As abonadosForm, ByVal apellido As String, ByVal nombre As String, ByVal conProvincia As Boolean, Optional ByVal codigo As String = "1A2B")
         f.Alta.PerformClick()
         f.TextApellido.Text = apellido : f.TextNombre.Text = nombre
-        f.TextCodigo.Text = "1A2B"
+        f.TextCodigo.Text = codigo
         f.ComboPanel.SelectedIndex = 0 : f.ComboConfiguracion.SelectedIndex = 0
         f.TextCalle.Text = "mitre" : f.TextNumero.Text = "12" : f.TextPiso.Text = "3" : f.TextDepto.Text = "B"
         f.TextLocalidad.Text = "tandil" : f.TextCP.Text = "7000" : f.TextTel1.Text = "4441234"
@@ -29,6 +29,12 @@ Public Class AbonadosTests
                                                               u.Alta.PerformClick()
                                                               u.ComboUsuario.Text = "operador" : u.TextPass.Text = "clave" : u.ComboNivel.SelectedIndex = 1
                                                               u.Ok.PerformClick()
+                                                              ' A typed name that matches no user selects none: Baja and Editar do nothing.
+                                                              u.ComboUsuario.Text = "nadie"
+                                                              u.ComboUsuario.SelectedIndex = -1
+                                                              u.Baja.PerformClick()
+                                                              u.Editar.PerformClick()
+                                                              Assert.False(u.Ok.Enabled)
                                                               u.Close()
                                                           End Sub, Sub() Programa.Principal.MenuUsuarios.PerformClick())
                           readUsers()
@@ -132,12 +138,15 @@ Public Class AbonadosTests
                                                                      NuevoAbonado(f, "sinnombre", "", True)
                                                                      CType(f, abonadosForm).Cancelar.PerformClick()
                                                                      NuevoAbonado(f, "sinprovincia", "luis", False)
+                                                                     CType(f, abonadosForm).Cancelar.PerformClick()
+                                                                     ' A code of five hex digits is refused.
+                                                                     NuevoAbonado(f, "codigolargo", "eva", True, "1A2B3")
                                                                      f.Close()
                                                                  Else
                                                                      Programa.Aceptar(f)
                                                                  End If
                                                              End Sub, Sub() Programa.Principal.MenuAbonados.PerformClick())
-                          Assert.Equal({" Abonados", "Atención", "Atención"}, titulos.ToArray())
+                          Assert.Equal({" Abonados", "Atención", "Atención", "Atención"}, titulos.ToArray())
                           readAbonados(False)
                           Assert.Equal(antes, abonados.Count)
                       End Sub)

@@ -11,14 +11,27 @@ Public Class ConfiguracionesTests
         Throw New Exception("no row with " & columna & " = " & valor.ToString)
     End Sub
 
+    ' A key reaching a text box, as typing it would.
+    Private Shared Sub Tecla(ByVal t As TextBox, ByVal metodo As String, ByVal e As EventArgs)
+        GetType(TextBox).GetMethod(metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t, {e})
+    End Sub
+
     <Fact>
     Public Sub Configuracion_CopiadaConUnValorCambiadoSeGuarda_YLaDeFabricaNoSeToca()
         Dim deFabricaEditable As Boolean = True
+        ' A second panel, chosen and kept while the form is rebuilt by Copiar and Cancelar.
+        Dim otro As New SyriRa.panel With {.id = 2, .codigo = "SR9", .version = "1.0"}
         Programa.EnUI(Sub()
                           configuracionSeleccionada = Nothing
+                          paneles.Add(otro)
                           Programa.Respondiendo(Sub(f)
                                                     If TypeOf f Is configuracionesForm Then
                                                         Dim c = CType(f, configuracionesForm)
+                                                        c.ComboPanel.SelectedItem = otro
+                                                        c.Copiar.PerformClick()
+                                                        c.Cancelar.PerformClick()
+                                                        Assert.Same(otro, c.ComboPanel.SelectedItem)
+                                                        c.ComboPanel.SelectedItem = paneles(0)
                                                         deFabricaEditable = c.Editar.Enabled OrElse c.Baja.Enabled
                                                         c.Copiar.PerformClick()
                                                         c.ComboConfig.Text = "Mía"
@@ -28,10 +41,18 @@ Public Class ConfiguracionesTests
                                                         c.Close()
                                                     ElseIf TypeOf f Is seccionForm Then
                                                         Dim s = CType(f, seccionForm)
+                                                        ' Shift plus a digit types a symbol, which is refused.
+                                                        Dim t = CType(s.TableDatos.GetControlFromPosition(1, 1), TextBox)
+                                                        t.Text = ""
+                                                        Dim simbolo As New KeyPressEventArgs("%"c)
+                                                        Tecla(t, "OnKeyDown", New KeyEventArgs(Keys.D5 Or Keys.Shift))
+                                                        Tecla(t, "OnKeyPress", simbolo)
+                                                        Assert.True(simbolo.Handled)
                                                         s.TableDatos.GetControlFromPosition(1, 1).Text = "12"
                                                         s.Ok.PerformClick()
                                                     End If
                                                 End Sub, Sub() Programa.Principal.MenuConfiguraciones.PerformClick())
+                          paneles.Remove(otro)
                           ' Read again from the database, as on the next start.
                           readConfiguraciones()
                       End Sub)

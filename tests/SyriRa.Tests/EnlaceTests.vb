@@ -61,6 +61,14 @@ Public Class EnlaceTests
         panel.Iniciar()
         Try
             Programa.EnUI(Sub()
+                              ' The interface on the USB port, with no device plugged, does not open.
+                              Dim comm = numeroCOMM
+                              numeroCOMM = "USB"
+                              abonadoSeleccionado = New abonado With {.id_abonado = 9999, .id_panel = 1, .id_configuracion = 1}
+                              Programa.Principal.ComboEnlace.SelectedItem = " Interface"
+                              Assert.Equal({"Error"}, Programa.Respondiendo(AddressOf Programa.Aceptar, Sub() Programa.Principal.BotonConectar.PerformClick()).ToArray())
+                              Assert.Equal(modem.estadosModem.DESCONECTADO, modemIns.estadoModem)
+                              numeroCOMM = comm
                               Conectar()
                               With Programa.Principal
                                   Esperar(Function() .StatusComunicacion.Text = "UDP: conectado" AndAlso Led(.Panel_Listo) = Color.Lime)

@@ -98,6 +98,21 @@ Public Class SeccionesTests
                                   Esperar(Function() Valor(5, 1) = "00001256")
                                   Assert.Equal({"1", "0", "0", "1"}, {Valor(1, 1), Valor(1, 2), Valor(1, 7), Valor(1, 8)})
                                   Assert.Equal({"1", "3", "0899", "30", "77"}, {Valor(2, 1), Valor(2, 2), Valor(3, 1), Valor(4, 1), Valor(4, 2)})
+
+                                  ' A subscriber whose configuration is gone still edits its own values, and a value
+                                  ' that is in no drop-down list (7) is kept by Ok.
+                                  configuracionValor.findValorBySeccionItem(abonadoSeleccionado.secciones.configuracionValores, 2, 2).valor = "7"
+                                  abonadoSeleccionado.id_configuracion = -5
+                                  .DataSecciones.ClearSelection()
+                                  Fila(2).Selected = True
+                                  Programa.Respondiendo(Sub(f)
+                                                            Dim s = CType(f, seccionForm)
+                                                            Assert.Equal("Retardada", s.TableDatos.GetControlFromPosition(1, 1).Text)
+                                                            Assert.Null(CType(s.TableDatos.GetControlFromPosition(1, 2), ComboBox).SelectedItem)
+                                                            s.Ok.PerformClick()
+                                                        End Sub, Sub() Programa.Evento(Programa.Principal, "DataSecciones_DoubleClick", EventArgs.Empty))
+                                  abonadoSeleccionado.id_configuracion = 1
+                                  Assert.Equal({"1", "7"}, {Valor(2, 1), Valor(2, 2)})
                               End With
                               ' Stored: the values survive a new selection.
                               Programa.Respondiendo(Sub(f) CType(f, buscarForm).Ok.PerformClick(), Sub() Programa.Principal.BuscarAbonado.PerformClick())
