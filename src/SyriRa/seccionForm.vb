@@ -244,7 +244,8 @@ Public Class seccionForm
             ' "FA", and Val("&hFA") = 250 is accepted.
             s = s.Remove(tb.SelectionStart, tb.SelectionLength)
             s = Microsoft.VisualBasic.Left(s, tb.SelectionStart) + e.KeyChar + Microsoft.VisualBasic.Right(s, s.Length - tb.SelectionStart)
-            If Val("&h" & s) > 255 Then
+            ' A key that gives no hex digit, such as Shift plus a digit, is rejected.
+            If Not Uri.IsHexDigit(e.KeyChar) OrElse Val("&h" & s) > 255 Then
                 e.Handled = True
             Else
                 ' Stored hex is kept uppercase.
@@ -315,12 +316,14 @@ Public Class seccionForm
 
     Private Sub keypress_seccionTipo4(ByVal sender As Object, ByVal e As KeyPressEventArgs)
         ' There is no range check for tipo 4/5; length is bounded only by MaxLength = longitud.
+        ' A key that gives no hex digit, such as Shift plus a digit, is rejected.
         Dim tb As TextBox
 
         tb = CType(sender, TextBox)
 
         If tb.Tag = "CHECK" Then
             e.KeyChar = Char.ToUpper(e.KeyChar)
+            e.Handled = Not Uri.IsHexDigit(e.KeyChar)
         End If
     End Sub
 
