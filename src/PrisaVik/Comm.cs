@@ -65,7 +65,7 @@ namespace PrisaVik
         {
             ipep    = new IPEndPoint(IPAddress.Any, 0);  //any interface
             sender  = new IPEndPoint(IPAddress.Any, 0);
-			remote  = (EndPoint)sender;
+			remote  = sender;
             cripto = new CGM1();
         }
         //
@@ -213,13 +213,13 @@ namespace PrisaVik
             if (!connected)
             {
                 sock = new Socket(AddressFamily.InterNetwork, SocketType.Dgram, ProtocolType.Udp);
-                sock.Bind((EndPoint)ipep);
+                sock.Bind(ipep);
                 sock.Blocking = true;
                 connected = true;
             }
             byteData = System.Text.Encoding.ASCII.GetBytes(s);
             targ = new IPEndPoint(IPAddress.Parse(serverIp), serverPort);
-            sock.SendTo(byteData, byteData.Length, SocketFlags.None, (EndPoint)targ);
+            sock.SendTo(byteData, byteData.Length, SocketFlags.None, targ);
         }
 
         public void sendId(string uid)

@@ -15,7 +15,7 @@ namespace PrisaVik
         public string fwVersion = "";
         public string telNum1 = "";
         public string telNum2 = "";
-        public string telNumSIm = "";
+        public string telNumSim = "";
         public UInt16 criptoKey = 0;
         public bool encripted = false;
     }

@@ -82,7 +82,7 @@ namespace PrisaVik
             eq.loc = getCell(range, i, 6);
             eq.telNum1 = getCell(range, i, 7);
             eq.telNum2 = getCell(range, i, 8);
-            eq.telNumSIm = getCell(range, i, 9);
+            eq.telNumSim = getCell(range, i, 9);
             list.Add(eq);
             return true;
         }
@@ -105,7 +105,7 @@ namespace PrisaVik
             range.Cells[r, 6] = list[i].loc;
             range.Cells[r, 7] = list[i].telNum1;
             range.Cells[r, 8] = list[i].telNum2;
-            range.Cells[r, 9] = list[i].telNumSIm;
+            range.Cells[r, 9] = list[i].telNumSim;
             return true;
         }
 

@@ -1,7 +1,6 @@
 using System;
 using System.Collections.Generic;
 using System.Linq;
-using System.Reflection;
 using Excel = Microsoft.Office.Interop.Excel;
 
 namespace PrisaVik
@@ -49,7 +48,7 @@ namespace PrisaVik
                     string smallVal = value.Substring(3 * i, 2);
                     if ((size > 1) && (i < size - 1))
                         if (value[3 * i + 2] != ',') return false;
-                    ushort tmp = Convert.ToUInt16(smallVal, 16);
+                    Convert.ToUInt16(smallVal, 16);
                 }
                 catch
                 {
@@ -73,7 +72,7 @@ namespace PrisaVik
                     string smallVal = value.Substring(4 * i, 3);
                     if ((size > 1) && (i < size - 1))
                         if (value[4 * i + 3] != ',') return false;
-                    byte tmp = Convert.ToByte(smallVal, 10);
+                    Convert.ToByte(smallVal, 10);
                 }
                 catch
                 {
@@ -95,7 +94,7 @@ namespace PrisaVik
                 try
                 {
                     string smallVal = value.Substring(2 * i, 2);
-                    ushort tmp = Convert.ToUInt16(smallVal, 16);
+                    Convert.ToUInt16(smallVal, 16);
                 }
                 catch
                 {
@@ -134,7 +133,7 @@ namespace PrisaVik
                 try
                 {
                     string smallVal = value.Substring(2 * i, 2);
-                    ushort tmp = Convert.ToUInt16(smallVal, 10);
+                    Convert.ToUInt16(smallVal, 10);
                 }
                 catch
                 {
@@ -160,7 +159,7 @@ namespace PrisaVik
                     string smallVal = value.Substring(6 * i, 5);
                     if ((size > 1) && (i < size - 1))
                         if (value[6 * i + 5] != ',') return false;
-                    ushort tmp = Convert.ToUInt16(smallVal, 10);
+                    Convert.ToUInt16(smallVal, 10);
                 }
                 catch
                 {

@@ -238,7 +238,7 @@ namespace PrisaVik
             try
             {
                 Excel.Workbooks oWBs = oXL.Workbooks;   //Excel client...
-                Excel.Workbook oWB = (Excel.Workbook)oWBs.Open(fname); //the spreadsheet
+                Excel.Workbook oWB = oWBs.Open(fname); //the spreadsheet
                 Excel._Worksheet oSheet = oWB.Sheets[1];      //the first sheet
                 Excel.Range oRng = oSheet.UsedRange;      //compute used cells
 

@@ -107,7 +107,7 @@ namespace SyriRa
             groupBox6 = new GroupBox();
             buttonEqSeekNext = new Button();
             buttonEqSeekPrev = new Button();
-            buttonEqSeeek = new Button();
+            buttonEqSeek = new Button();
             label15 = new Label();
             comboBoxEqSeek = new ComboBox();
             label14 = new Label();
@@ -168,7 +168,7 @@ namespace SyriRa
             buttonFotaStart = new Button();
             labelFotaSeconds = new Label();
             labelFotaProgress = new Label();
-            buttonFotaCancell = new Button();
+            buttonFotaCancel = new Button();
             buttonFotaReset = new Button();
             groupBox13 = new GroupBox();
             textBoxDateTime = new TextBox();
@@ -198,7 +198,7 @@ namespace SyriRa
             textBoxCtrlTo = new TextBox();
             textBoxCtrlFrom = new TextBox();
             progressBarCtrls = new ProgressBar();
-            button1 = new Button();
+            buttonCtrlsLoad = new Button();
             buttonCtrlsDwnLoad = new Button();
             groupBox15 = new GroupBox();
             buttonCtrlDec = new Button();
@@ -208,7 +208,7 @@ namespace SyriRa
             label33 = new Label();
             textBoxCtrlTeach = new TextBox();
             groupBox14 = new GroupBox();
-            button4 = new Button();
+            buttonCtrlsLoadTemplate = new Button();
             buttonCtrlsSaveTemplate = new Button();
             checkBoxNextAuto = new CheckBox();
 
@@ -383,8 +383,8 @@ namespace SyriRa
             buttonEqSeekNext.AutoSize = true;
             buttonEqSeekPrev.Text = "< Anterior";
             buttonEqSeekPrev.AutoSize = true;
-            buttonEqSeeek.Text = "Buscar";
-            buttonEqSeeek.AutoSize = true;
+            buttonEqSeek.Text = "Buscar";
+            buttonEqSeek.AutoSize = true;
             label15.Text = "Campo";
             label15.AutoSize = true;
             label14.Text = "Texto";
@@ -490,8 +490,8 @@ namespace SyriRa
             buttonFotaStart.AutoSize = true;
             labelFotaSeconds.AutoSize = true;
             labelFotaProgress.AutoSize = true;
-            buttonFotaCancell.Text = "Cancelar";
-            buttonFotaCancell.AutoSize = true;
+            buttonFotaCancel.Text = "Cancelar";
+            buttonFotaCancel.AutoSize = true;
             buttonFotaReset.Text = "Reiniciar";
             buttonFotaReset.AutoSize = true;
             groupBox13.Text = "Fecha y hora";
@@ -535,8 +535,8 @@ namespace SyriRa
             label31.AutoSize = true;
             textBoxCtrlTo.Width = 150;
             textBoxCtrlFrom.Width = 150;
-            button1.Text = "Cargar archivo";
-            button1.AutoSize = true;
+            buttonCtrlsLoad.Text = "Cargar archivo";
+            buttonCtrlsLoad.AutoSize = true;
             buttonCtrlsDwnLoad.Text = "Escribir controles";
             buttonCtrlsDwnLoad.AutoSize = true;
             groupBox15.Text = "Aprender";
@@ -556,8 +556,8 @@ namespace SyriRa
             groupBox14.Text = "Plantillas";
             groupBox14.AutoSize = true;
             groupBox14.AutoSizeMode = AutoSizeMode.GrowAndShrink;
-            button4.Text = "Cargar plantilla";
-            button4.AutoSize = true;
+            buttonCtrlsLoadTemplate.Text = "Cargar plantilla";
+            buttonCtrlsLoadTemplate.AutoSize = true;
             buttonCtrlsSaveTemplate.Text = "Guardar plantilla";
             buttonCtrlsSaveTemplate.AutoSize = true;
             checkBoxNextAuto.Text = "Siguiente libre";
@@ -576,13 +576,13 @@ namespace SyriRa
             comboBoxEqSeek.DropDownStyle = ComboBoxStyle.DropDownList;
             comboBoxEqSeek.Items.AddRange(new object[] { "Todos", "Nombre", "Dirección", "UID" });
             buttonFotaResume.Enabled = false;
-            buttonFotaCancell.Enabled = false;
+            buttonFotaCancel.Enabled = false;
 
             FlowLayoutPanel flow_groupBox1 = new FlowLayoutPanel { AutoSize = true, AutoSizeMode = AutoSizeMode.GrowAndShrink, FlowDirection = FlowDirection.TopDown, WrapContents = false, Location = new Point(3, 16) };
             flow_groupBox1.Controls.AddRange(new Control[] { label1, textBoxServerIp, label2, textBoxServerPort, label3, textBoxMyUid });
             groupBox1.Controls.Add(flow_groupBox1);
             FlowLayoutPanel flow_groupBox6 = new FlowLayoutPanel { AutoSize = true, AutoSizeMode = AutoSizeMode.GrowAndShrink, FlowDirection = FlowDirection.TopDown, WrapContents = false, Location = new Point(3, 16) };
-            flow_groupBox6.Controls.AddRange(new Control[] { label15, comboBoxEqSeek, label14, textBoxEqSeek, buttonEqSeeek, buttonEqSeekPrev, buttonEqSeekNext });
+            flow_groupBox6.Controls.AddRange(new Control[] { label15, comboBoxEqSeek, label14, textBoxEqSeek, buttonEqSeek, buttonEqSeekPrev, buttonEqSeekNext });
             groupBox6.Controls.Add(flow_groupBox6);
             FlowLayoutPanel flow_groupBox4 = new FlowLayoutPanel { AutoSize = true, AutoSizeMode = AutoSizeMode.GrowAndShrink, FlowDirection = FlowDirection.TopDown, WrapContents = false, Location = new Point(3, 16) };
             flow_groupBox4.Controls.AddRange(new Control[] { label10, textBoxEqName, label6, textBoxEqAddr, label8, textBoxEqLoc, label9, textBoxEqTel1, textBoxEqTel2 });
@@ -618,13 +618,13 @@ namespace SyriRa
             flow_groupBox11.Controls.AddRange(new Control[] { label24, textBoxFotaInfoI, label25, textBoxFotaInfoA, buttonUpdFotaInfo });
             groupBox11.Controls.Add(flow_groupBox11);
             FlowLayoutPanel flow_groupBox12 = new FlowLayoutPanel { AutoSize = true, AutoSizeMode = AutoSizeMode.GrowAndShrink, FlowDirection = FlowDirection.TopDown, WrapContents = false, Location = new Point(3, 16) };
-            flow_groupBox12.Controls.AddRange(new Control[] { buttonFotaStart, buttonFotaResume, buttonFotaCancell, buttonFotaReset, progressBarFota, labelFotaProgress, labelFotaSeconds });
+            flow_groupBox12.Controls.AddRange(new Control[] { buttonFotaStart, buttonFotaResume, buttonFotaCancel, buttonFotaReset, progressBarFota, labelFotaProgress, labelFotaSeconds });
             groupBox12.Controls.Add(flow_groupBox12);
             FlowLayoutPanel flow_groupBox15 = new FlowLayoutPanel { AutoSize = true, AutoSizeMode = AutoSizeMode.GrowAndShrink, FlowDirection = FlowDirection.TopDown, WrapContents = false, Location = new Point(3, 16) };
             flow_groupBox15.Controls.AddRange(new Control[] { label33, textBoxCtrlTeach, buttonCtrlDec, buttonCtrlInc, checkBoxNextAuto, buttonCtrlsTeach, buttonCtrlsDelete });
             groupBox15.Controls.Add(flow_groupBox15);
             FlowLayoutPanel flow_groupBox14 = new FlowLayoutPanel { AutoSize = true, AutoSizeMode = AutoSizeMode.GrowAndShrink, FlowDirection = FlowDirection.TopDown, WrapContents = false, Location = new Point(3, 16) };
-            flow_groupBox14.Controls.AddRange(new Control[] { button4, buttonCtrlsSaveTemplate });
+            flow_groupBox14.Controls.AddRange(new Control[] { buttonCtrlsLoadTemplate, buttonCtrlsSaveTemplate });
             groupBox14.Controls.Add(flow_groupBox14);
             FlowLayoutPanel flow_panel1 = new FlowLayoutPanel { Dock = DockStyle.Fill };
             flow_panel1.Controls.AddRange(new Control[] { LedServerConn, ledEqConn });
@@ -663,17 +663,17 @@ namespace SyriRa
             tabPageBat.Controls.Add(flow_tabPageBat);
 
             FlowLayoutPanel flow_tabPageCtRem = new FlowLayoutPanel { Dock = DockStyle.Fill, AutoSize = true, AutoScroll = true };
-            flow_tabPageCtRem.Controls.AddRange(new Control[] { label31, textBoxCtrlFrom, label32, textBoxCtrlTo, buttonCtrlsUpld, button1, buttonCtrlsDwnLoad, progressBarCtrls, groupBox15, groupBox14 });
+            flow_tabPageCtRem.Controls.AddRange(new Control[] { label31, textBoxCtrlFrom, label32, textBoxCtrlTo, buttonCtrlsUpld, buttonCtrlsLoad, buttonCtrlsDwnLoad, progressBarCtrls, groupBox15, groupBox14 });
             tabPageCtRem.Controls.Add(flow_tabPageCtRem);
             tabControl1.Dock = DockStyle.Fill;
             tabControl1.Controls.AddRange(new Control[] { tabPageSetup, tabPageDevices, tabPageCtrlStatus, tabPageProg, tabPageEvents, tabPageFota, tabPageCmd, tabPageBat, tabPageCtRem });
             panel1.Dock = DockStyle.Bottom;
             panel1.Height = 36;
 
-            buttonProgDownload.Click += new System.EventHandler(button1_Click);
-            button1.Click += new System.EventHandler(button1_Click_1);
-            buttonCtrlsDwnLoad.Click += new System.EventHandler(button2_Click);
-            button4.Click += new System.EventHandler(button4_Click);
+            buttonProgDownload.Click += new System.EventHandler(buttonProgDownload_Click);
+            buttonCtrlsLoad.Click += new System.EventHandler(buttonCtrlsLoad_Click);
+            buttonCtrlsDwnLoad.Click += new System.EventHandler(buttonCtrlsDwnLoad_Click);
+            buttonCtrlsLoadTemplate.Click += new System.EventHandler(buttonCtrlsLoadTemplate_Click);
             buttonArmDarm.Click += new System.EventHandler(buttonArmDarm_Click);
             buttonCmdSend.Click += new System.EventHandler(buttonCmdSend_Click);
             buttonConnect.Click += new System.EventHandler(buttonConnect_Click);
@@ -689,10 +689,10 @@ namespace SyriRa
             buttonEqConnect.Click += new System.EventHandler(buttonEqConnect_Click);
             buttonEqNext.Click += new System.EventHandler(buttonEqNext_Click);
             buttonEqPrev.Click += new System.EventHandler(buttonEqPrev_Click);
-            buttonEqSeeek.Click += new System.EventHandler(buttonEqSeeek_Click);
+            buttonEqSeek.Click += new System.EventHandler(buttonEqSeek_Click);
             buttonEqSeekNext.Click += new System.EventHandler(buttonEqSeekNext_Click);
             buttonEqSeekPrev.Click += new System.EventHandler(buttonEqSeekPrev_Click);
-            buttonFotaCancell.Click += new System.EventHandler(buttonFotaCancell_Click);
+            buttonFotaCancel.Click += new System.EventHandler(buttonFotaCancel_Click);
             buttonFotaReset.Click += new System.EventHandler(buttonFotaReset_Click);
             buttonFotaResume.Click += new System.EventHandler(buttonFotaResume_Click);
             buttonFotaStart.Click += new System.EventHandler(buttonFotaStart_Click);

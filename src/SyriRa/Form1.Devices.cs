@@ -391,8 +391,8 @@ namespace SyriRa
             updateArmStatus();
             updateFailures();
             refreshZones();
-            refresPgm();
-            refresDateTime();
+            refreshPgm();
+            refreshDateTime();
         }
 
 
@@ -724,7 +724,7 @@ namespace SyriRa
             textBoxEqFwVer.Text = e.fwVersion;
             textBoxEqTel1.Text = e.telNum1;
             textBoxEqTel2.Text = e.telNum2;
-            textBoxEqTelSm.Text = e.telNumSIm;
+            textBoxEqTelSm.Text = e.telNumSim;
         }
         private void setEquipFromCtrls(EquipoCR800 e)
         {
@@ -750,7 +750,7 @@ namespace SyriRa
 
             e.telNum1 = textBoxEqTel1.Text;
             e.telNum2 = textBoxEqTel2.Text;
-            e.telNumSIm = textBoxEqTelSm.Text;
+            e.telNumSim = textBoxEqTelSm.Text;
         }
         private void clrEquip(EquipoCR800 e)
         {
@@ -763,7 +763,7 @@ namespace SyriRa
             e.encripted = false;
             e.telNum1 = "";
             e.telNum2 = "";
-            e.telNumSIm = "";
+            e.telNumSim = "";
         }
         private void copyEquip(EquipoCR800 de, EquipoCR800 se)
         {
@@ -776,7 +776,7 @@ namespace SyriRa
             de.encripted = se.encripted;
             de.telNum1 = se.telNum1;
             de.telNum2 = se.telNum2;
-            de.telNumSIm = se.telNumSIm;
+            de.telNumSim = se.telNumSim;
         }
         /// <summary>
         /// The panel number shown is 1-based, so index 0 is shown as 1.
@@ -1026,7 +1026,7 @@ namespace SyriRa
         }
 
 
-        private void buttonEqSeeek_Click(object sender, EventArgs e)
+        private void buttonEqSeek_Click(object sender, EventArgs e)
         {
             findFirst();
         }
@@ -1222,7 +1222,7 @@ namespace SyriRa
             eqList.saveToExcel(setup.eqFile);
         }
 
-        private bool changeEquFileToExixting()
+        private bool changeEqFileToExisting()
         {
             OpenFileDialog openFileDialog1 = new OpenFileDialog();
 
@@ -1281,7 +1281,7 @@ namespace SyriRa
             res = System.Windows.Forms.MessageBox.Show("Quiere usar un archivo existente", "Archivo de equipos", MessageBoxButtons.YesNo, MessageBoxIcon.Question);
             if (res == DialogResult.Yes)
             {
-                if (changeEquFileToExixting())
+                if (changeEqFileToExisting())
                     return;
             }
 
@@ -1368,21 +1368,13 @@ namespace SyriRa
 
         private string progFname(EquipoCR800 eq)
         {
-            string fname;
-
             // The file name is the panel uid with a "PRG_" prefix inside the program folder.
-            fname = setup.progFolder + "\\PRG_" + eq.uid ;
-
-            return fname;
+            return setup.progFolder + "\\PRG_" + eq.uid;
         }
 
         private string ctrlsFname(EquipoCR800 eq)
         {
-            string fname;
-
-            fname = setup.progFolder + "\\PRG_" + eq.uid + "_RCC";
-
-            return fname;
+            return setup.progFolder + "\\PRG_" + eq.uid + "_RCC";
         }
         private void buttonProgLoad_Click(object sender, EventArgs e)
         {

@@ -116,7 +116,7 @@ namespace SyriRa
             }
         }
 
-        private void button1_Click(object sender, EventArgs e)
+        private void buttonProgDownload_Click(object sender, EventArgs e)
         {
             if (sections.sections.Count == 0) return;
             // Sends every section, which replaces the panel's whole programming. The buttons stay
@@ -271,16 +271,15 @@ namespace SyriRa
             if (fwu.fwuBlockCount == 0)labelFotaSeconds.Text = "";
             else
             {
-                // Seconds are taken from the tick count divided by 10,000,000, since one tick is
-                // 100 ns. The cast to int keeps only elapsed differences meaningful, so only the
+                // The cast to int keeps only elapsed differences meaningful, so only the
                 // subtraction from fotaStartSec is used.
-                int curSec = (int)(DateTime.Now.Ticks/10000000);
+                int curSec = (int)(DateTime.Now.Ticks / TimeSpan.TicksPerSecond);
                 curSec -= fotaStartSec;
                 // Remaining time is extrapolated linearly from the average time per block so far.
                 // Example: 40 of 200 blocks in 20 s gives (200 - 40) * 20 / 40 = 80 s. Multiplying
                 // before dividing keeps integer precision; the zero-block case is handled above so
                 // this never divides by zero.
-                curSec = (int)(fwu.fwuTotalBlk - fwu.fwuBlockCount) * curSec / (int)fwu.fwuBlockCount;
+                curSec = (int)(fwu.fwuTotalBlk - fwu.fwuBlockCount) * curSec / fwu.fwuBlockCount;
                 labelFotaSeconds.Text = "restan " + curSec.ToString() + " s";
             }
             // This divides by fwuTotalBlk, so a total of zero blocks would throw here and on the
@@ -289,7 +288,7 @@ namespace SyriRa
             
             // Scales to the bar's own Maximum rather than assuming 100, so the bar works with any
             // range set in the designer.
-            progressBarFota.Value = (progressBarFota.Maximum * (int)fwu.fwuBlockCount) / (int)fwu.fwuTotalBlk;
+            progressBarFota.Value = (progressBarFota.Maximum * fwu.fwuBlockCount) / (int)fwu.fwuTotalBlk;
             progressBarFota.Visible = true;
             labelFotaProgress.Visible = true;
             labelFotaSeconds.Visible = true;
@@ -308,14 +307,14 @@ namespace SyriRa
             buttonFotaStart.Enabled = true;
             buttonFotaReset.Enabled = true;
             buttonFotaResume.Enabled = false;
-            buttonFotaCancell.Enabled = false;
+            buttonFotaCancel.Enabled = false;
         }
 
         private void ctrlsFotaPause()
         {
             buttonUpdFotaInfo.Enabled = true;
             buttonFotaResume.Enabled = true;
-            buttonFotaCancell.Enabled = true;
+            buttonFotaCancel.Enabled = true;
             buttonFotaStart.Enabled = false;
             buttonFotaReset.Enabled = false;
         }
@@ -324,7 +323,7 @@ namespace SyriRa
         {
             buttonUpdFotaInfo.Enabled = false;
             buttonFotaResume.Enabled = false;
-            buttonFotaCancell.Enabled = false;
+            buttonFotaCancel.Enabled = false;
             buttonFotaStart.Enabled = false;
             buttonFotaReset.Enabled = false;
         }
@@ -347,7 +346,7 @@ namespace SyriRa
                 if (fotaRes == FwUpdate.fwuStatus.FINISHED_OK)
                 {
                     fwu.fwuStream.Close();
-                    int curSec = (int)(DateTime.Now.Ticks / 10000000);
+                    int curSec = (int)(DateTime.Now.Ticks / TimeSpan.TicksPerSecond);
                     curSec -= fotaStartSec;
                     MessageBox.Show("FOTA Finalizado OK a los " + curSec.ToString() + " s", "FOTA", MessageBoxButtons.OK, MessageBoxIcon.Information);
                     fotaBarOff();
@@ -441,7 +440,7 @@ namespace SyriRa
                     {
                         // Start time is taken only after the panel accepts the start command, so
                         // the remaining-time estimate covers the transfer alone.
-                        fotaStartSec = (int)(DateTime.Now.Ticks / 10000000);
+                        fotaStartSec = (int)(DateTime.Now.Ticks / TimeSpan.TicksPerSecond);
                         ctrlsFotaRun();
                         doFota();
                     }
@@ -503,7 +502,7 @@ namespace SyriRa
             updateRtc();
         }
 
-        private void buttonFotaCancell_Click(object sender, EventArgs e)
+        private void buttonFotaCancel_Click(object sender, EventArgs e)
         {
             fwu.fwuOn = false;
             fwu.fwuStream.Close();
@@ -630,9 +629,9 @@ namespace SyriRa
             }
             // Voltages arrive in tenths of a volt. Example: 0138 is shown as 13.8 V. The current
             // is already in mA.
-            textBoxBatVin.Text = ((float)vin / 10.0).ToString() + " V";
-            textBoxBatVChrg.Text = ((float)vch / 10.0).ToString() + " V";
-            textBoxBatVTest.Text = ((float)vte / 10.0).ToString() + " V";
+            textBoxBatVin.Text = (vin / 10.0).ToString() + " V";
+            textBoxBatVChrg.Text = (vch / 10.0).ToString() + " V";
+            textBoxBatVTest.Text = (vte / 10.0).ToString() + " V";
             textBoxBatIChrg.Text = ic.ToString() + " mA";
 
             // Test voltage below 12.0 V counts as low battery. Charge current and input voltage
@@ -675,12 +674,12 @@ namespace SyriRa
             }
 
             // Controls read from the panel are saved at once to the file for this equipment, so a
-            // later load through button1_Click_1 finds them.
+            // later load through buttonCtrlsLoad_Click finds them.
             uploadControls(fromIdx, toIdx);
             saveCtrlsToFile(ctrlsFname(equip));
         }
 
-        private void button1_Click_1(object sender, EventArgs e)
+        private void buttonCtrlsLoad_Click(object sender, EventArgs e)
         {
             Cursor.Current = Cursors.WaitCursor;
             if (!remCtrls.loadFromExcel(ctrlsFname(equip)))
@@ -691,7 +690,7 @@ namespace SyriRa
 
         }
 
-        private void button2_Click(object sender, EventArgs e)
+        private void buttonCtrlsDwnLoad_Click(object sender, EventArgs e)
         {
             DialogResult dlgRes;
             int fromIdx, toIdx;
@@ -854,7 +853,7 @@ namespace SyriRa
 
         }
 
-        private void button4_Click(object sender, EventArgs e)
+        private void buttonCtrlsLoadTemplate_Click(object sender, EventArgs e)
         {
             OpenFileDialog openFileDialog1 = new OpenFileDialog();
             openFileDialog1.InitialDirectory = setup.progFolder;

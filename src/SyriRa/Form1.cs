@@ -131,7 +131,7 @@ namespace SyriRa
         private GroupBox groupBox6;
         private Button buttonEqSeekNext;
         private Button buttonEqSeekPrev;
-        private Button buttonEqSeeek;
+        private Button buttonEqSeek;
         private Label label15;
         private ComboBox comboBoxEqSeek;
         private Label label14;
@@ -192,7 +192,7 @@ namespace SyriRa
         private Button buttonFotaStart;
         private Label labelFotaSeconds;
         private Label labelFotaProgress;
-        private Button buttonFotaCancell;
+        private Button buttonFotaCancel;
         private Button buttonFotaReset;
         private GroupBox groupBox13;
         private TextBox textBoxDateTime;
@@ -222,7 +222,7 @@ namespace SyriRa
         private TextBox textBoxCtrlTo;
         private TextBox textBoxCtrlFrom;
         private ProgressBar progressBarCtrls;
-        private Button button1;
+        private Button buttonCtrlsLoad;
         private Button buttonCtrlsDwnLoad;
         private GroupBox groupBox15;
         private Button buttonCtrlDec;
@@ -232,7 +232,7 @@ namespace SyriRa
         private Label label33;
         private TextBox textBoxCtrlTeach;
         private GroupBox groupBox14;
-        private Button button4;
+        private Button buttonCtrlsLoadTemplate;
         private Button buttonCtrlsSaveTemplate;
         private CheckBox checkBoxNextAuto;
 
@@ -321,11 +321,11 @@ namespace SyriRa
         /// separated by commas. For example, a mask of 0b101 gives "BYP:01,03", and an empty mask
         /// gives just "BYP:". The loop runs i from 1 to 32, so mask bits 0 to 31 are sent.
         /// </summary>
-        string makeCmedByp()
+        string makeCmdByp()
         {
             int i;
             uint m=0x00000001;
-            System.String res = "BYP:";
+            string res = "BYP:";
             bool started = false;
 
             // m is the mask bit for zone i, so bit 0 is zone 1.
@@ -568,23 +568,23 @@ namespace SyriRa
         /// </summary>
         bool chkRtcCmdResp(string resp)
         {
-            int s2000, m, h, d, mo, s;
+            int year, month, hour, day, minute, second;
             if (resp.Length < 17)
                 return false;
             if (resp.Substring(0, 4) != "RTC:")
                 return false;
             try
             {
-                d = Int32.Parse(resp.Substring(11, 2));
-                m = Int32.Parse(resp.Substring(13, 2));
+                day = Int32.Parse(resp.Substring(11, 2));
+                month = Int32.Parse(resp.Substring(13, 2));
                 // The year is held as two digits and is taken to be in the 2000s. For example,
                 // "24" gives 2024.
-                s2000 = 2000 + Int32.Parse(resp.Substring(15, 2));
-                h = Int32.Parse(resp.Substring(4, 2));
-                mo = Int32.Parse(resp.Substring(6, 2));
-                s = Int32.Parse(resp.Substring(8, 2));
-                rtcStr = d.ToString("D2") + "/" + m.ToString("D2") + "/" + s2000.ToString("D4");
-                rtcStr += " " + h.ToString("D2") + ":" + mo.ToString("D2") + ":" + s.ToString("D2");
+                year = 2000 + Int32.Parse(resp.Substring(15, 2));
+                hour = Int32.Parse(resp.Substring(4, 2));
+                minute = Int32.Parse(resp.Substring(6, 2));
+                second = Int32.Parse(resp.Substring(8, 2));
+                rtcStr = day.ToString("D2") + "/" + month.ToString("D2") + "/" + year.ToString("D4");
+                rtcStr += " " + hour.ToString("D2") + ":" + minute.ToString("D2") + ":" + second.ToString("D2");
             }
             catch
             {
@@ -665,7 +665,7 @@ namespace SyriRa
         private void buttonZSend_Click(object sender, EventArgs e)
         {
             string cmd;
-            cmd = makeCmedByp();
+            cmd = makeCmdByp();
             if (!execCmd(cmd, 5000))
                 return;
             if (!chkBypassCmdResp(server.receiveData()))
@@ -688,7 +688,7 @@ namespace SyriRa
         /// </summary>
         void togglePgm(int pgm)
         {
-            uint m = (uint)(1 << (pgm - 1)); //Cardinal
+            uint m = (uint)(1 << (pgm - 1));
             pgms ^= m;
         }
         /// <summary>
@@ -745,7 +745,7 @@ namespace SyriRa
         /// </summary>
         private void updatePgm(int pgm)
         {
-            uint m = (uint)(1 << (pgm - 1)); //Cardinal
+            uint m = (uint)(1 << (pgm - 1));
             Color c;
 
             if ((pgms & m) != 0)
@@ -791,7 +791,7 @@ namespace SyriRa
         {
             textBoxDateTime.Text = rtcStr;
         }
-        void refresPgm()
+        void refreshPgm()
         {
             if (!execCmd("PGM", 5000))
                 return;
@@ -803,7 +803,7 @@ namespace SyriRa
             updateAllPgm();
         }
 
-        void refresDateTime()
+        void refreshDateTime()
         {
             if (!execCmd("RTC", 5000))
                 return;
@@ -912,7 +912,7 @@ namespace SyriRa
             }
             else
             {
-                if (!invalidSectioData(section, prq))
+                if (!invalidSectionData(section, prq))
                     return false;
                 sections.addSection(section, ty, size, "");
             }
@@ -1015,7 +1015,7 @@ namespace SyriRa
                 return -1;
             // Numbers 98 to 149 are outside the remote-control range on every teach, erase and
             // read path.
-            if (res > 97 && res < 150) //Excluding kreypad/arming
+            if (res > 97 && res < 150) //Excluding keypad/arming
                 return -1;
             return res;
         }
@@ -1040,7 +1040,7 @@ namespace SyriRa
             }
             if (res > 999 || res < 50)
                 return -1;
-            if (res > 97 && res < 150) //Excluding kreypad/arming
+            if (res > 97 && res < 150) //Excluding keypad/arming
                 return -1;
             if (resp.Length < 8)
                 return -1;
@@ -1048,7 +1048,7 @@ namespace SyriRa
                 return -1;
             return res;
         }
-        bool invalidSectioData(int sec, string data)
+        bool invalidSectionData(int sec, string data)
         {
             string s = "Seccion [" + sec.ToString("D03") + "] = " + data;
             if (MessageBox.Show(s, "Datos invalidos", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) == DialogResult.OK)
@@ -1090,7 +1090,7 @@ namespace SyriRa
                 sections.sections[i].value = val;
             else
             {
-                if (!invalidSectioData(j, val))
+                if (!invalidSectionData(j, val))
                     return false;
             }
             return true;
@@ -1119,7 +1119,7 @@ namespace SyriRa
             string cmd = "";
             if (i < 50 || i > 999)
                 return false;
-            if (i > 97 && i < 150) //Excluding kreypad/arming
+            if (i > 97 && i < 150) //Excluding keypad/arming
                 return false;
             cmd = "TCH:C," + i.ToString("D03") + ",T";
             if (!execCmd(cmd, 3000))
@@ -1170,7 +1170,7 @@ namespace SyriRa
             string cmd = "";
             if (i < 50 || i > 999)
                 return false;
-            if (i > 97 && i < 150) //Excluding kreypad/arming
+            if (i > 97 && i < 150) //Excluding keypad/arming
                 return false;
             cmd = "TCH:C," + i.ToString("D03") + ",E";
             if (!execCmd(cmd, 3000))
@@ -1192,7 +1192,7 @@ namespace SyriRa
             string cmd = "";
             if (i < 50 || i > 999)
                 return true;
-            if (i > 97 && i < 150) //Excluding kreypad/arming
+            if (i > 97 && i < 150) //Excluding keypad/arming
                 return true;
             cmd = "RCCC" + i.ToString("D03");
             if (!execCmd(cmd, 3000))

@@ -88,7 +88,7 @@ namespace SyriRa
             {
                 // An empty cell has a null Value2, and the call throws. The catch turns that into
                 // "", so callers never get null.
-                cellValue = ((string)(range.Cells[row, col].Value2.ToString()));
+                cellValue = range.Cells[row, col].Value2.ToString();
             }
             catch
             {

@@ -168,7 +168,7 @@ public class DispositivosTests
                 // Erased in the device, then written back from the file.
                 Ui.Answering(() => Ui.Click(form, "buttonCtrlsDelete"), DialogResult.OK);
                 Assert.False(device.Controls.ContainsKey(50));
-                Ui.Click(form, "button1");
+                Ui.Click(form, "buttonCtrlsLoad");
                 Assert.Equal(new[] { "RCC Download", "OK" }, Ui.Answering(() => Ui.Click(form, "buttonCtrlsDwnLoad"), DialogResult.OK, DialogResult.OK));
                 Assert.Equal(code, device.Controls[50]);
 

@@ -111,14 +111,14 @@ public class EquiposTests
                 {
                     seek.SelectedIndex = field;
                     Ui.SetText(form, "textBoxEqSeek", text);
-                    Ui.Answering(() => Ui.Click(form, "buttonEqSeeek"));
+                    Ui.Answering(() => Ui.Click(form, "buttonEqSeek"));
                     Assert.Equal(expected, Ui.Text(form, "textBoxEqName"));
                 }
                 Assert.Equal("Azul", Ui.Text(form, "textBoxEqLoc"));
                 // The address is not searched by name.
                 seek.SelectedIndex = 1;
                 Ui.SetText(form, "textBoxEqSeek", "Rivadavia");
-                Ui.Answering(() => Ui.Click(form, "buttonEqSeeek"));
+                Ui.Answering(() => Ui.Click(form, "buttonEqSeek"));
                 Assert.Equal("Casa Norte", Ui.Text(form, "textBoxEqName"));
             }
             finally { form.Close(); }
