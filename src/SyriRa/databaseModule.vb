@@ -191,7 +191,7 @@ Module databaseModule
                 Dim us As New usuario
 
                 us.id_usuario = dr("id_usuario")
-                us.v = getStringFromDataReader(dr, "usuario")
+                us.nombre = getStringFromDataReader(dr, "usuario")
                 us.password = getStringFromDataReader(dr, "password")
                 us.nivel = dr("nivel")
 
@@ -222,14 +222,14 @@ Module databaseModule
             End While
 
             cmd.CommandText = "INSERT INTO usuarios (id_usuario, usuario, [password], nivel) VALUES (" & us.id_usuario & ", ?, ?, " & us.nivel & ")"
-            agregarParametroTexto(cmd, us.v, False)
+            agregarParametroTexto(cmd, us.nombre, False)
             agregarParametroTexto(cmd, us.password, False)
 
             cmd.Connection = localConn
             cmd.ExecuteNonQuery()
         Else
             cmd.CommandText = "UPDATE usuarios SET usuario=?, [password]=?, nivel=" & us.nivel & " where id_usuario=" & us.id_usuario
-            agregarParametroTexto(cmd, us.v, False)
+            agregarParametroTexto(cmd, us.nombre, False)
             agregarParametroTexto(cmd, us.password, False)
 
             cmd.Connection = localConn

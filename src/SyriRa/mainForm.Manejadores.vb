@@ -38,7 +38,7 @@ Partial Public Class mainForm
                 Return
             End If
         End Using
-        LoginState.Text = currentUser.v
+        LoginState.Text = currentUser.nombre
 
         bSourceSecciones = New BindingSource
         bSourceEventos = New BindingSource

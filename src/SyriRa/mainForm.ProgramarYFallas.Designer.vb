@@ -6,7 +6,7 @@ Partial Public Class mainForm
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart3()
+    Private Sub InitializeComponentProgramarYFallas()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(mainForm))
         Me.ProgramarExclusion7.Size = New System.Drawing.Size(17, 17)
         Me.ProgramarExclusion7.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage

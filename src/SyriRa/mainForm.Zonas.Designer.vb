@@ -3,7 +3,7 @@ Partial Public Class mainForm
     Inherits System.Windows.Forms.Form
 
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart4()
+    Private Sub InitializeComponentZonas()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(mainForm))
         Me.MemoriaViolada1.TabIndex = 22
         Me.MemoriaViolada1.TabStop = False

@@ -979,10 +979,10 @@ Partial Class mainForm
         Me.TableLayoutPanel2.ColumnCount = 3
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
-        InitializeComponentPart2()
-        InitializeComponentPart3()
-        InitializeComponentPart4()
-        InitializeComponentPart5()
+        InitializeComponentMonitor()
+        InitializeComponentProgramarYFallas()
+        InitializeComponentZonas()
+        InitializeComponentSeccionesEventos()
     End Sub
 End Class
 End Namespace

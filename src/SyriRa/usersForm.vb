@@ -7,12 +7,12 @@ Public Class usersForm
 
     Protected Overloads Overrides Sub OnLoad(ByVal e As System.EventArgs)
         MyBase.OnLoad(e)
-        preparaForm(currentUser.v)
+        preparaForm(currentUser.nombre)
     End Sub
 
     Public Sub preparaForm(ByVal user As String)
         ComboUsuario.Items.Clear()
-        ComboUsuario.DisplayMember = "v"
+        ComboUsuario.DisplayMember = "nombre"
         For Each usr As usuario In usuarios
             ComboUsuario.Items.Add(usr)
         Next
@@ -93,21 +93,21 @@ Public Class usersForm
     End Sub
 
     Private Sub Cancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancelar.Click
-        preparaForm(currentUser.v)
+        preparaForm(currentUser.nombre)
     End Sub
 
     Private Sub Ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ok.Click
         If usuarioEditado Is Nothing Then
             Dim usr As New usuario
             usr.id_usuario = -1
-            usr.v = ComboUsuario.Text
+            usr.nombre = ComboUsuario.Text
             usr.password = TextPass.Text
             usr.nivel = Val(ComboNivel.Text)
             saveUser(usr)
         Else
             usuarioEditado.nivel = Val(ComboNivel.Text)
             usuarioEditado.password = TextPass.Text
-            usuarioEditado.v = ComboUsuario.Text
+            usuarioEditado.nombre = ComboUsuario.Text
             saveUser(usuarioEditado)
         End If
         readUsers()
@@ -118,7 +118,7 @@ Public Class usersForm
         If ComboUsuario.SelectedItem Is Nothing Then Exit Sub
         If currentUser.id_usuario = CType(ComboUsuario.SelectedItem, usuario).id_usuario Then
             MsgBox("No se puede eliminar el usuario que esta logueado en el sistema actualmente!" + vbCrLf + _
-                "Si desea eliminar al usuario '" + currentUser.v + "', cierre el programa " + _
+                "Si desea eliminar al usuario '" + currentUser.nombre + "', cierre el programa " + _
                 "y vuelva a ingresar utilizando otra cuenta de usuario (con los permisos necesarios " + _
                 "para eliminar usuarios).", MsgBoxStyle.Information, "Error")
             Exit Sub
@@ -128,7 +128,7 @@ Public Class usersForm
                 deleteUser(.SelectedItem)
             End With
             readUsers()
-            preparaForm(currentUser.v)
+            preparaForm(currentUser.nombre)
         End If
     End Sub
 
@@ -142,7 +142,7 @@ Public Class usersForm
         End If
         TextPass.Enabled = True
         ComboUsuario.Items.Clear()
-        ComboUsuario.Text = usuarioEditado.v
+        ComboUsuario.Text = usuarioEditado.nombre
         Alta.Enabled = False
         Baja.Enabled = False
         Editar.Enabled = False

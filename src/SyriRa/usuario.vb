@@ -1,6 +1,6 @@
 Namespace SyriRa
 ''' <summary>
-''' User record; the property v holds the user name.
+''' User record; the property nombre holds the user name.
 ''' </summary>
 Public Class usuario
 
@@ -19,7 +19,7 @@ Public Class usuario
          _id_usuario = Value
       End Set
    End Property
-   Public Property v() As String
+   Public Property nombre() As String
       Get
          Return _usuario
       End Get
@@ -46,13 +46,13 @@ Public Class usuario
 
 
    ''' <summary>
-   ''' Returns the first user whose v equals name, or Nothing when there is no match or the list is
+   ''' Returns the first user whose nombre equals name, or Nothing when there is no match or the list is
    ''' Nothing.
    ''' </summary>
    Public Shared Function findUserByName(ByRef lista As List(Of usuario), ByVal name As String) As usuario
       If lista Is Nothing Then Return Nothing
       For Each instance In lista
-         If instance.v = name Then Return instance
+         If instance.nombre = name Then Return instance
       Next
       Return Nothing
    End Function

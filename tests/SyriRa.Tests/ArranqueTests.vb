@@ -10,7 +10,7 @@ Public Class ArranqueTests
         Programa.EnUI(Sub()
                           Assert.True(File.Exists(APP_DB_PATH & "data.mdb"))
                           Assert.True(File.Exists(APP_DB_PATH & "local.mdb"))
-                          Assert.Equal("admin", currentUser.v)
+                          Assert.Equal("admin", currentUser.nombre)
                           Assert.Equal("admin", Programa.Principal.LoginState.Text)
                           Assert.Equal(1, paneles.Count)
                           Assert.Equal(7, paneles(0).secciones.Count)
