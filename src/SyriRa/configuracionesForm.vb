@@ -3,8 +3,8 @@ Public Class configuracionesForm
 
     Dim eliminarColumnas As New List(Of String)
     Dim eliminarColumnasGrupos As New List(Of String)
-    Dim bSource As New BindingSource
-    Dim bSource2 As New BindingSource
+    Dim bSourceSecciones As New BindingSource
+    Dim bSourceGrupos As New BindingSource
     Dim loaded As Boolean = False
     ''' <summary>
     ''' True from Copiar or Editar until Ok, Cancelar or preparaForm. It is passed to
@@ -60,10 +60,10 @@ Public Class configuracionesForm
         DataSecciones.AutoGenerateColumns = False
         DataSecciones.DataSource = Nothing
         DataSecciones.Columns.Clear()
-        bSource.Filter = ""
-        bSource.Sort = ""
-        bSource.DataSource = Nothing
-        bSource.Clear()
+        bSourceSecciones.Filter = ""
+        bSourceSecciones.Sort = ""
+        bSourceSecciones.DataSource = Nothing
+        bSourceSecciones.Clear()
 
         With ComboPanel
             Dim panelAnterior As Object = .SelectedItem
@@ -119,7 +119,7 @@ Public Class configuracionesForm
         Cancelar.Enabled = False
 
 
-        preparaSecciones(DataSecciones, eliminarColumnas, bSource, ComboPanel.SelectedItem, False, False)
+        preparaSecciones(DataSecciones, eliminarColumnas, bSourceSecciones, ComboPanel.SelectedItem, False, False)
         Call preparaDataGrupos()
 
 
@@ -133,7 +133,7 @@ Public Class configuracionesForm
         TextFiltro.Text = ""
         Call readGruposSecciones(ComboPanel.SelectedItem)
 
-        Call preparaSecciones(DataSecciones, eliminarColumnas, bSource, ComboPanel.SelectedItem, False, False)
+        Call preparaSecciones(DataSecciones, eliminarColumnas, bSourceSecciones, ComboPanel.SelectedItem, False, False)
         Call preparaDataGrupos()
 
         ' Without a panel the grids were just emptied, so there are no columns to arrange.
@@ -151,7 +151,7 @@ Public Class configuracionesForm
                 ' Val gives 0 for non-numeric text, so typing "abc" filters on "id_seccion=0 OR
                 ' descripcion LIKE '%abc%'". Apostrophes are doubled so that O'Neil becomes
                 ' '%O''Neil%' and does not end the literal.
-                bSource.Filter = "id_seccion=" & Val(TextFiltro.Text) & " OR descripcion LIKE '%" & TextFiltro.Text.Replace("'", "''") & "%'"
+                bSourceSecciones.Filter = "id_seccion=" & Val(TextFiltro.Text) & " OR descripcion LIKE '%" & TextFiltro.Text.Replace("'", "''") & "%'"
 
         End Select
 
@@ -365,7 +365,7 @@ Public Class configuracionesForm
         ' Rebuilds the zone grid whenever its tab is selected again, so it shows the current
         ' panel.
         If TabOpciones.SelectedTab Is TabPageConfig Then
-            preparaSecciones(DataSecciones, eliminarCols, bSource, ComboPanel.SelectedItem, False, False)
+            preparaSecciones(DataSecciones, eliminarCols, bSourceSecciones, ComboPanel.SelectedItem, False, False)
             Call acomodaColumnas(DataSecciones, eliminarCols, -1, Nothing)
         End If
 
@@ -373,7 +373,7 @@ Public Class configuracionesForm
 
     Private Sub preparaDataGrupos()
         Call readGruposSecciones(ComboPanel.SelectedItem)
-        Call preparaGruposSecciones(DataGruposSecciones, eliminarColumnasGrupos, bSource2, ComboPanel.SelectedItem, False)
+        Call preparaGruposSecciones(DataGruposSecciones, eliminarColumnasGrupos, bSourceGrupos, ComboPanel.SelectedItem, False)
 
     End Sub
 
