@@ -384,7 +384,7 @@ Public Class modem
         Dim vs As Double
         Dim cur As String
         Dim curInt As Integer
-        Dim m As Exception, curDVal As Double
+        Dim curDVal As Double
         Select Case e.ProgressPercentage
             Case modemBck.progresos.TIMEOUT
                 RaiseEvent timeoutModem()
@@ -498,7 +498,7 @@ Public Class modem
                             End Select
                         End If
                     Next
-                Catch m
+                Catch ex As Exception
                     RaiseEvent errorRespuestaModem()
                 End Try
         End Select
@@ -728,7 +728,7 @@ Public Class modem
             tmp.AddRange(uEnc.GetBytes(bufferOut))
             tmp.Insert(0, CByte(tmp.Count))
             tmp.Insert(0, &H0)
-            Dim wrote As Boolean = Me.usb.worker.Write(tmp.ToArray)
+            Me.usb.worker.Write(tmp.ToArray)
         End Sub
 
         Private Sub USBonTimeout() Handles usb.Timeout

@@ -76,13 +76,11 @@ Public Class receptorIP
     End Sub
 
     Private Sub rxProc()
-        Dim len As Integer
         While Not kill
             ' Polls every 100 ms instead of blocking, so setting kill ends the loop within about
             ' one interval.
             Try
                 If connected AndAlso sock.Available > 0 Then
-                    len = sock.Available
                     Try
                         ' rxData and rxString are overwritten by each datagram. Invoke waits for the
                         ' form handler to return, so the next datagram is read only after that.
